@@ -58,12 +58,12 @@ Public Class frminvbrowser
     Dim favstartpoint As New Point(809, 3)
     Dim favstartpointY As New Point(809, 86)
     Dim Newfrm As frminvbrowser
-    Dim Newtb As TabPage
+    Dim Newtb As WinUI.Controls.TabPage
     If e.Control And e.KeyCode = Keys.T Then
       i = i + 1
       If flag = True Then
         Newfrm = New frminvbrowser
-        Newtb = New TabPage(Newfrm)
+        Newtb = New WinUI.Controls.TabPage(Newfrm)
         IbrowserManager.AddTab(Newtb, "")
         flag = False
       Else
