@@ -103,9 +103,9 @@ Public Class Customization
     ''' the open windows change without a restart.
     ''' </summary>
     Private Sub btnblue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnblue.Click
-        My.Settings.ZalsaTroRed = True
-        My.Settings.ZalsaTroBlue = False
-        My.Settings.ZalsaTroGreen = True
+        My.Settings.ZalsaTroRed = False
+        My.Settings.ZalsaTroBlue = True
+        My.Settings.ZalsaTroGreen = False
         btnblue.Enabled = False
         btnred.Enabled = True
         btngreen.Enabled = True
@@ -119,9 +119,9 @@ Public Class Customization
     End Sub
 
     Private Sub btnred_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnred.Click
-        My.Settings.ZalsaTroRed = False
-        My.Settings.ZalsaTroBlue = True
-        My.Settings.ZalsaTroGreen = True
+        My.Settings.ZalsaTroRed = True
+        My.Settings.ZalsaTroBlue = False
+        My.Settings.ZalsaTroGreen = False
         btnred.Enabled = False
         btnblue.Enabled = True
         btngreen.Enabled = True
@@ -169,9 +169,9 @@ Public Class Customization
     End Sub
 
     Private Sub btngreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btngreen.Click
-        My.Settings.ZalsaTroRed = True
-        My.Settings.ZalsaTroBlue = True
-        My.Settings.ZalsaTroGreen = False
+        My.Settings.ZalsaTroRed = False
+        My.Settings.ZalsaTroBlue = False
+        My.Settings.ZalsaTroGreen = True
         btnred.Enabled = True
         btnblue.Enabled = True
         btngreen.Enabled = False
@@ -376,8 +376,8 @@ Public Class Customization
 
     Private Sub btnbluered_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnbluered.Click
         My.Settings.ZalsaTroRed = False
-        My.Settings.ZalsaTroBlue = True
-        My.Settings.ZalsaTroGreen = True
+        My.Settings.ZalsaTroBlue = False
+        My.Settings.ZalsaTroGreen = False
         btnred.Enabled = True
         btnblue.Enabled = True
         btngreen.Enabled = True

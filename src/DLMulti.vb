@@ -222,7 +222,7 @@ Public Class DLMulti
                                             End
                                         End If
                                     Else
-                                        progbar1.Value = 100
+                                        progbar2.Value = 100
                                         If Not Ibrowser.Visible Then
                                             My.Settings.DL1 = ""
                                             My.Settings.DL2 = ""
@@ -270,7 +270,7 @@ Public Class DLMulti
                                             End
                                         End If
                                     Else
-                                        progbar1.Value = 100
+                                        progbar3.Value = 100
                                         If Not Ibrowser.Visible Then
                                             My.Settings.DL1 = ""
                                             My.Settings.DL2 = ""
@@ -318,7 +318,7 @@ Public Class DLMulti
                                             End
                                         End If
                                     Else
-                                        progbar1.Value = 100
+                                        progbar4.Value = 100
                                         If Not Ibrowser.Visible Then
                                             My.Settings.DL1 = ""
                                             My.Settings.DL2 = ""
@@ -366,7 +366,7 @@ Public Class DLMulti
                                             End
                                         End If
                                     Else
-                                        progbar1.Value = 100
+                                        progbar5.Value = 100
                                         If Not Ibrowser.Visible Then
                                             My.Settings.DL1 = ""
                                             My.Settings.DL2 = ""

@@ -164,7 +164,7 @@ Public Class MusicLibrary
                 Dim temp9 As New TreeViewSerializer
                 temp9.DeserializeTreeView(tvplaylist, Playlist_Xml3)
             Else
-                If My.Settings.ZalsaTroPlaylist IsNot Nothing Then
+                If My.Settings.ZalsaTroPlaylist = "" Then
                     MessageBox.Show("Select the ZalsaTroPlaylist.xml file from the folder you installed SolroRex.")
                     ' The chosen file only updates the setting in OFD_FileOk. Nothing is loaded
                     ' into the playlist here.
@@ -327,7 +327,7 @@ Public Class MusicLibrary
             Dim temp6 As New TreeViewSerializer
             temp6.SerializeTreeView(tvplaylist, xmlpath5)
         Else
-            If My.Settings.ZalsaTroPlaylist IsNot Nothing Then
+            If My.Settings.ZalsaTroPlaylist <> "" Then
                 Dim temp As New TreeViewSerializer
                 temp.SerializeTreeView(tvplaylist, My.Settings.ZalsaTroPlaylist)
             End If

@@ -419,18 +419,7 @@ Public Class frminvbrowser
       CopyLinkLocationTool.Enabled = False
     End If
     If Not IsNothing(oElement) Then
-      If oElement.TagName = "A" Then
-        OpenNewTabTool.Enabled = True
-        OpenIE.Enabled = True
-        mnulink.Enabled = True
-      Else
-        OpenNewTabTool.Enabled = False
-        OpenIE.Enabled = False
-        mnulink.Enabled = False
-      End If
-    End If
-    If Not IsNothing(oElement) Then
-      If oElement.TagName = "FONT" Then
+      If oElement.TagName = "A" OrElse oElement.TagName = "FONT" Then
         OpenNewTabTool.Enabled = True
         OpenIE.Enabled = True
         mnulink.Enabled = True
