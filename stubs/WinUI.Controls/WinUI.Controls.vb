@@ -133,6 +133,8 @@ Namespace WinUI.Controls
 
         Public Sub New()
             MyBase.New(New TravelButtonControl())
+            AutoSize = False
+            Size = Control.Size
         End Sub
 
         Public ReadOnly Property ButtonControl As TravelButtonControl
