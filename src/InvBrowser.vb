@@ -54,6 +54,14 @@ Public Class InvBrowser
         MyBase.OnNewWindow(e)
     End Sub
 
+    ''' <summary>
+    ''' Hands each key pressed in the page on as PreviewKeyDown, which Mono does not raise here.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        OnPreviewKeyDown(New PreviewKeyDownEventArgs(keyData))
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
     Protected Overrides Sub OnNavigated(e As WebBrowserNavigatedEventArgs)
         MyBase.OnNavigated(e)
         OnDocumentTitleChanged(EventArgs.Empty)

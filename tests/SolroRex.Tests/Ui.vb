@@ -45,6 +45,11 @@ Public Module Ui
 
     Private Sub Start()
         Program.Settings.Reset()
+        ' As the main window's Load makes them, since the tabs add to them unchecked.
+        Program.Settings.URLHistory = New Specialized.StringCollection
+        Program.Settings.DLHistory = New Specialized.StringCollection
+        Program.Settings.UnblockedSites = New Specialized.StringCollection
+        Program.Settings.UserInfo = New Specialized.StringCollection
         Messages.Clear()
         Answer = DialogResult.OK
         If answerTimer Is Nothing Then
