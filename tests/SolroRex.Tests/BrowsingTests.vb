@@ -114,4 +114,123 @@ Public Class BrowsingTests
                    Assert.Contains(other, Program.Settings.DLHistory.Cast(Of String))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub BlockedPopUpShowsTheInfoBarWhoseMenuOpensIt()
+        Ui.Run(Sub()
+                   Dim popup = Site.Page("/popup.html", "Pop-up")
+                   Dim body = "<span onclick=""window.open('" & popup & "')"">Offer</span><a href=""" & popup & """ target=""_blank"">Blank</a>"
+                   Dim popper = Function() NewTab(Site.Page("/popper.html", "Popper", body))
+                   Dim opens = Sub(tab As frminvbrowser, tag As String, opened As Boolean)
+                                   Dim count = Main.tc.TabPages.Count
+                                   Raise.Pointer(tab.wb, tag, MouseButtons.Left)
+                                   Assert.Equal(count - CInt(opened), Main.tc.TabPages.Count)
+                                   Assert.Equal(Not opened, tab.InfoBar.Visible)
+                               End Sub
+                   Dim first = popper()
+                   opens(first, "SPAN", False)
+                   Raise.Fire(first.InfoBar.Controls(0), "Click", EventArgs.Empty)
+                   Assert.True(first.PopupCM.Visible)
+                   first.TemporarilyAllowPopupsFromThisSiteTool.PerformClick()
+                   Assert.False(first.InfoBar.Visible)
+                   Assert.Equal("Pop-up", IbrowserManager.CurrentWB.DocumentTitle)
+
+                   Dim second = popper()
+                   opens(second, "SPAN", False)
+                   second.AddSiteToUnblockedSites.PerformClick()
+                   Assert.Contains("127.0.0.1", Program.Settings.UnblockedSites.Cast(Of String))
+                   Assert.Equal("Pop-up", IbrowserManager.CurrentWB.DocumentTitle)
+                   opens(popper(), "SPAN", True)
+
+                   Program.Settings.UnblockedSites.Clear()
+                   Dim third = popper()
+                   opens(third, "SPAN", False)
+                   third.TurnOffPopupBlockerTool.PerformClick()
+                   Assert.False(Program.Settings.Popupblocker)
+                   opens(popper(), "SPAN", True)
+                   Program.Settings.Popupblocker = True
+                   opens(popper(), "A", True)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LinkAndImageMenusOpenCopyAndLoad()
+        Ui.Run(Sub()
+                   Dim target = Site.Page("/target.html", "Target")
+                   Dim picture As New IO.MemoryStream
+                   Using image As New Bitmap(3, 2)
+                       image.Save(picture, Imaging.ImageFormat.Gif)
+                   End Using
+                   Dim source = Site.Serve("/picture.gif", picture.ToArray)
+                   Dim body = "<a href=""" & target & """>Plain</a><p><a href=""" & target & """><font>Styled</font></a></p><img src=""picture.gif"" alt=""pic"">"
+                   Dim tab = NewTab(Site.Page("/links.html", "Links", body))
+                   Dim count = Main.tc.TabPages.Count
+                   For Each tag In {"A", "FONT"}
+                       Main.tc.SelectedTab = Main.tc.TabPages(tab)
+                       Raise.Pointer(tab.wb, "IMG")
+                       Raise.Pointer(tab.wb, tag, MouseButtons.Right)
+                       Assert.True(tab.OpenNewTabTool.Enabled, tag)
+                       Assert.True(tab.CopyLinkLocationTool.Enabled, tag)
+                       tab.CopyLinkLocationTool.PerformClick()
+                       Assert.Equal(target, Clipboard.GetText)
+                       tab.OpenNewTabTool.PerformClick()
+                       Assert.Equal("Target", IbrowserManager.CurrentWB.DocumentTitle)
+                   Next
+                   Main.tc.SelectedTab = Main.tc.TabPages(tab)
+                   Raise.Pointer(tab.wb, "IMG", MouseButtons.Right)
+                   Assert.False(tab.OpenNewTabTool.Enabled)
+                   Assert.True(tab.mnucopyimgtool.Enabled)
+                   tab.mnucopyimgtool.PerformClick()
+                   Assert.True(Clipboard.ContainsImage)
+                   tab.mnuopennewtab.PerformClick()
+                   Assert.Equal(source, IbrowserManager.CurrentWB.Url.ToString)
+                   Assert.Equal(count + 3, Main.tc.TabPages.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PageMenuAddsFavouriteAndUnblockedSiteShowsSourceAndRefreshes()
+        Ui.Run(Sub()
+                   Dim tab = NewTab(Site.Page("/keep.html", "Keep Me", "<p>kept</p>"))
+                   Dim favorite = IO.Path.Combine(InvBrowser.FavoritesFolder, "Keep Me.url")
+                   IO.File.Delete(favorite)
+                   tab.CurrentURLToFavoritesTool.PerformClick()
+                   Assert.Contains("URL=" & tab.wb.Url.ToString, IO.File.ReadAllLines(favorite))
+                   Main.btnfavs.PerformClick()
+                   Assert.Contains("Keep Me", Main.lbfavs.Items.Cast(Of String))
+                   Main.favspanel.Visible = False
+                   tab.CurrentURLToUnblockedSitesTool.PerformClick()
+                   Assert.Contains("127.0.0.1", Program.Settings.UnblockedSites.Cast(Of String))
+                   tab.ShowSourceTool.PerformClick()
+                   Dim source = Application.OpenForms.Cast(Of Form).Last
+                   Assert.Contains("<p>kept</p>", source.Controls(0).Text)
+                   source.Close()
+                   Dim hits = Site.Hits("/keep.html")
+                   tab.RefreshTool.PerformClick()
+                   Assert.Equal(hits + 1, Site.Hits("/keep.html"))
+                   IO.File.Delete(favorite)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F11TogglesTheToolbarsAndShowTagsNamesTheElement()
+        Ui.Run(Sub()
+                   Dim tab = NewTab(Site.Page("/tags.html", "Tags", "<p>para</p>"))
+                   Dim f11 As New PreviewKeyDownEventArgs(Keys.F11)
+                   Raise.Fire(tab.wb, "PreviewKeyDown", f11)
+                   Assert.False(Main.Toolbar1.Visible)
+                   Assert.False(Main.Toolbar2.Visible)
+                   Assert.False(Main.mediaplayer.Visible)
+                   Raise.Fire(tab.wb, "PreviewKeyDown", f11)
+                   Raise.Fire(tab.wb, "PreviewKeyDown", f11)
+                   Assert.True(Main.Toolbar1.Visible)
+                   Assert.True(Main.mediaplayer.Visible)
+                   Main.ShowTagsTool.PerformClick()
+                   Assert.True(Program.Settings.ShowTags)
+                   Raise.Pointer(tab.wb, "P")
+                   Raise.Pointer(tab.wb, "P")
+                   Assert.Equal("<P>", Main.lblElement.Text)
+                   Main.ShowTagsTool.PerformClick()
+               End Sub)
+    End Sub
 End Class
