@@ -63,8 +63,13 @@ Public Module Ui
     End Sub
 
     Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
-        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList
-            Messages.Add(String.Join(" ", box.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " & box.Tag?.ToString)
+        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
+            If box.GetType.Name <> "MessageBoxForm" Then
+                ' Any other dialog (a file or folder chooser) is cancelled.
+                box.DialogResult = DialogResult.Cancel
+                Continue For
+            End If
+            Messages.Add(CStr(box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
             Dim button = box.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = Answer)
             If button IsNot Nothing Then button.PerformClick() Else box.DialogResult = Answer
         Next
