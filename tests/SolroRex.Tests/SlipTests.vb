@@ -22,7 +22,7 @@ Public Class SlipTests
                    Assert.Equal({False, False, True}, flags())
                    custom.btnbluered.PerformClick()
                    Assert.Equal({False, False, False}, flags())
-                   Assert.Contains(Ui.Messages, Function(m) m.Contains("bluered"))
+                   Assert.Contains("ZalsaTro is now bluered!", Ui.Messages)
                    custom.Close()
                End Sub)
     End Sub
