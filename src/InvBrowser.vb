@@ -62,6 +62,22 @@ Public Class InvBrowser
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
+    Private enabling As Boolean
+
+    ''' <summary>
+    ''' Mono refreshes a control whose Enabled state changes, as every modal dialog makes it, and
+    ''' a WebBrowser's Refresh reloads the page: here that refresh only repaints.
+    ''' </summary>
+    Protected Overrides Sub OnEnabledChanged(e As EventArgs)
+        enabling = True
+        MyBase.OnEnabledChanged(e)
+        enabling = False
+    End Sub
+
+    Public Overrides Sub Refresh()
+        If enabling Then Invalidate() Else MyBase.Refresh()
+    End Sub
+
     Protected Overrides Sub OnNavigated(e As WebBrowserNavigatedEventArgs)
         MyBase.OnNavigated(e)
         OnDocumentTitleChanged(EventArgs.Empty)
