@@ -89,6 +89,7 @@ Namespace Mono.WebKit
   ''' </summary>
   Friend Class Engine
     Friend Host As Control
+    Private WasEnabled As Boolean = True
     Friend Surface As Surface
     Friend Page As Document
     Private ReadOnly WindowFace As IWindow
@@ -195,7 +196,13 @@ Namespace Mono.WebKit
       Return True
     End Function
 
+    ''' <summary>
+    ''' Mono's Control.OnEnabledChanged calls Refresh to repaint, which on a WebBrowser reloads the
+    ''' page, so every modal dialog would reload every page. A user can't refresh a disabled page:
+    ''' a reload asked for while the control is disabled, or as it is enabled again, is that repaint.
+    ''' </summary>
     Public Sub Reload(opt As ReloadOption)
+      If Host IsNot Nothing AndAlso Not (Host.Enabled AndAlso WasEnabled) Then WasEnabled = Host.Enabled : Return
       If Pos >= 0 Then Open(History(Pos), Pos)
     End Sub
 
