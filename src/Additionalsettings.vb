@@ -49,18 +49,18 @@ Public Class Additionalsettings
             chkmusic.Checked = False
         End If
 
+        If My.Settings.ZalsaTroHistory = True Then
+            chkhistory.Checked = True
+        Else
+            chkhistory.Checked = False
+        End If
+
         ' This must run after the radio and download and music assignments, because their
         ' CheckedChanged handlers enable OK.
         If Not cbOS.SelectedIndex = -1 Then
             btnok.Enabled = False
         Else
             btnok.Enabled = True
-        End If
-
-        If My.Settings.ZalsaTroHistory = True Then
-            chkhistory.Checked = True
-        Else
-            chkhistory.Checked = False
         End If
         ' The collection must exist before the loop below and the Clear on close.
         If My.Settings.UnblockedSites Is Nothing Then
