@@ -45,12 +45,19 @@ Public Module Ui
 
     Private Sub Start()
         Program.Settings.Reset()
+        ' The lists the main window makes at its start, which the program adds to unchecked.
+        Program.Settings.URLHistory = New Specialized.StringCollection
+        Program.Settings.DLHistory = New Specialized.StringCollection
+        Program.Settings.UnblockedSites = New Specialized.StringCollection
+        Program.Settings.UserInfo = New Specialized.StringCollection
         Messages.Clear()
         Answer = DialogResult.OK
         If answerTimer Is Nothing Then
             answerTimer = New Timer With {.Interval = 50}
             AddHandler answerTimer.Tick, AddressOf AnswerMessageBoxes
             answerTimer.Start()
+            ' As the program's start does, the Windows user is the current one.
+            Program.User.InitializeWithWindowsUser()
             Program.MyProject.Forms.Ibrowser.Show()
             Pump()
         End If
@@ -58,8 +65,11 @@ Public Module Ui
     End Sub
 
     Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
-        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList
-            Messages.Add(String.Join(" ", box.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " & box.Tag?.ToString)
+        ' An answered box may stay listed a while; the Tag marks it answered.
+        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.Tag Is Nothing).ToList
+            ' Mono's message box draws its text itself and keeps it in a field of its own.
+            Messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)))
+            box.Tag = Answer
             Dim button = box.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = Answer)
             If button IsNot Nothing Then button.PerformClick() Else box.DialogResult = Answer
         Next
