@@ -1,0 +1,185 @@
+Imports System.ComponentModel
+
+''' <summary>The dialogs that fetch from the web: downloads, favourites check, YouTube.</summary>
+Public Class DownloadTests
+    <Fact>
+    Public Sub DownloadManagerDownloadsCancelsAndRemoves()
+        Ui.Run(Sub()
+                   Dim folder = Given.Folder()
+                   Program.Settings.DLHistory.Add(Web.Url("a.zip"))
+                   Program.Settings.DLHistory.Add(Web.Url("slow.zip"))
+                   Program.Settings.DefaultLocation = folder
+                   Main.DownloadManagerTool.PerformClick()
+                   Dim dm = Program.MyProject.Forms.DownloadManager
+                   Dim progress As String = Nothing
+                   AddHandler dm.Client.DownloadProgressChanged, Sub() progress = dm.txtbytes.Text
+                   Ui.Answer = DialogResult.No
+
+                   dm.lbdownloads.SelectedIndex = 0
+                   dm.btndownload.PerformClick()
+                   Assert.Equal("Cancel", dm.btndownload.Text)
+                   Ui.WaitFor(Function() Ui.Messages.Count = 1)
+                   Assert.Equal(Web.Body("a.zip"), IO.File.ReadAllBytes(folder & "a.zip"))
+                   Assert.Equal("1.76 KB Of 1.76 KB Downloaded", progress)
+                   Assert.Equal("Download", dm.btndownload.Text)
+
+                   progress = Nothing
+                   dm.lbdownloads.ClearSelected()
+                   dm.lbdownloads.SelectedIndex = 1
+                   dm.btndownload.PerformClick()
+                   Ui.WaitFor(Function() progress IsNot Nothing)
+                   dm.btndownload.PerformClick()
+                   Ui.WaitFor(Function() Ui.Messages.Count = 2)
+                   Assert.Equal({"Download Complete, would you like to open it now?", "The download was canceled!"}, Ui.Messages)
+                   Assert.False(IO.File.Exists(folder & "slow.zip"))
+
+                   dm.lbdownloads.ClearSelected()
+                   dm.lbdownloads.SelectedIndex = 0
+                   Raise.On(dm.DLHCM, "OnOpening", New CancelEventArgs)
+                   dm.RemoveSelectedTool.PerformClick()
+                   Assert.Equal({Web.Url("slow.zip")}, dm.lbdownloads.Items.Cast(Of String))
+                   Assert.Equal({Web.Url("slow.zip")}, Program.Settings.DLHistory.Cast(Of String))
+                   dm.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DownloadManagerWarnsWithoutFolderOrSelection()
+        Ui.Run(Sub()
+                   Program.Settings.DLHistory.Add(Web.Url("a.zip"))
+                   Main.DownloadManagerTool.PerformClick()
+                   Dim dm = Program.MyProject.Forms.DownloadManager
+                   dm.txtsaveto.Text = ""
+                   dm.lbdownloads.SelectedIndex = 0
+                   dm.btndownload.PerformClick()
+                   dm.txtsaveto.Text = Given.Folder()
+                   dm.lbdownloads.ClearSelected()
+                   dm.btndownload.PerformClick()
+                   Assert.Equal({"Make sure you pick a place to save the file.", "Make sure you select a url from the box above."}, Ui.Messages)
+                   Assert.Equal("Download", dm.btndownload.Text)
+                   dm.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>DLMulti opens from the download manager's Multi button, with the list it saved.</summary>
+    Private Function OpenMulti(ParamArray names As String()) As DLMulti
+        For Each name In names
+            Program.Settings.DLHistory.Add(Web.Url(name))
+        Next
+        Main.DownloadManagerTool.PerformClick()
+        Dim dm = Program.MyProject.Forms.DownloadManager
+        dm.btnmulti.PerformClick()
+        Assert.True(dm.IsDisposed)
+        Return Program.MyProject.Forms.DLMulti
+    End Function
+
+    <Fact>
+    Public Sub DLMultiDownloadsEveryFilledSlot()
+        Ui.Run(Sub()
+                   Dim folder = Given.Folder()
+                   Program.Settings.DefaultLocation = folder
+                   Dim multi = OpenMulti("b.zip", "c.zip")
+                   Assert.True(multi.Visible)
+                   Assert.Equal({Web.Url("b.zip"), Web.Url("c.zip")}, multi.lbdownloads.Items.Cast(Of String))
+                   multi.lbdownloads.SelectedIndex = 1
+                   Raise.On(multi.lbdownloads, "OnDoubleClick")
+                   multi.lbdownloads.SelectedIndex = 0
+                   Raise.On(multi.lbdownloads, "OnDoubleClick")
+                   Assert.Equal({Web.Url("c.zip"), Web.Url("b.zip"), ""}, {multi.tblink1.Text, multi.tblink2.Text, multi.tblink3.Text})
+
+                   Ui.Answer = DialogResult.No
+                   multi.btndownloads.PerformClick()
+                   Ui.WaitFor(Function() Ui.Messages.Count = 1)
+                   Ui.Pump(300)
+                   Assert.Equal({"Your download are complete, would you like to open the folder they are stored in now?"}, Ui.Messages)
+                   For Each name In {"b.zip", "c.zip"}
+                       Assert.Equal(Web.Body(name), IO.File.ReadAllBytes(folder & name))
+                   Next
+                   Assert.Equal({100, 100, 0}, {multi.progbar1.Value, multi.progbar2.Value, multi.progbar3.Value})
+                   multi.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DLMultiWarnsWithoutSelectionOrFolder()
+        Ui.Run(Sub()
+                   Dim multi = OpenMulti("b.zip")
+                   Raise.On(multi.lbdownloads, "OnDoubleClick")
+                   multi.btndownloads.PerformClick()
+                   multi.txtsaveto.Text = Given.Folder()
+                   multi.btndownloads.PerformClick()
+                   Assert.Equal({"Make sure you select a download!", "Make sure you pick a place to save the file.", "Make sure you select a url from the box above."}, Ui.Messages)
+                   Assert.Equal("", multi.tblink1.Text)
+                   multi.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CheckFavsListsEachFavouritesStatus()
+        Ui.Run(Sub()
+                   Dim folder = Given.Folder()
+                   IO.File.WriteAllText(folder & "good.url", "[InternetShortcut]" & vbCrLf & "URL=" & Web.Url("page.html") & vbCrLf)
+                   IO.File.WriteAllText(folder & "gone.url", "[InternetShortcut]" & vbCrLf & "URL=" & Web.Url("missing.html") & vbCrLf)
+                   IO.File.WriteAllText(folder & "notes.txt", "URL=" & Web.Url("other.html"))
+                   Main.CheckFavsTool.PerformClick()
+                   Dim check = Program.MyProject.Forms.CheckFavs
+                   ' Load hands over the Favorites folder, which Mono does not have; then this one.
+                   Ui.WaitFor(Function() Not check.BackgroundWorker.IsBusy)
+                   Ui.Messages.Clear()
+                   check.BackgroundWorker.RunWorkerAsync(folder.TrimEnd("/"c))
+                   Ui.WaitFor(Function() Ui.Messages.Count = 1)
+                   Assert.Equal({"ZalsaTro has checked all your favorites!"}, Ui.Messages)
+                   Assert.Equal({Web.Url("missing.html") & " - Error 404", Web.Url("page.html") & " - OK"},
+                                check.lbfavs.Items.Cast(Of String).OrderBy(Function(s) s))
+                   Assert.Equal("Checking Favorites Complete!", check.CurrentOp.Text)
+                   check.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The YouTube dialog's two browsers open pages of their own: they are asked of the local
+    ''' server, so nothing leaves this machine.
+    ''' </summary>
+    Private Sub OpenYoutube(test As Action(Of YoutubeDL))
+        Dim proxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy(Web.Url(""))
+        Try
+            Main.YoutubeTool.PerformClick()
+            test(Program.MyProject.Forms.YoutubeDL)
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub YoutubePlaysAWatchUrlAndKeepsTheSavedUrls()
+        Ui.Run(Sub()
+                   Program.Settings.YoutubeURLS = "http://www.youtube.com/watch?v=one"
+                   OpenYoutube(Sub(youtube)
+                                   Assert.Equal("http://www.youtube.com/watch?v=one", youtube.rtburls.Text)
+                                   youtube.txturl.Text = "http://www.youtube.com/watch?v=NVUn48kb7bw"
+                                   youtube.btnplay.PerformClick()
+                                   Assert.Equal("http://www.youtube.com/watch?v=NVUn48kb7bw", youtube.wb1.Url.ToString)
+                                   youtube.rtburls.Text = "http://www.youtube.com/watch?v=two"
+                                   youtube.Close()
+                               End Sub)
+                   Assert.Equal("http://www.youtube.com/watch?v=two", Program.Settings.YoutubeURLS)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub YoutubeWarnsOfAnEmptyOrOtherUrl()
+        Ui.Run(Sub()
+                   OpenYoutube(Sub(youtube)
+                                   Dim shown = youtube.wb1.Url
+                                   youtube.btnplay.PerformClick()
+                                   youtube.txturl.Text = Web.Url("page.html")
+                                   youtube.btnplay.PerformClick()
+                                   Assert.Contains("You have no url in the box", Ui.Messages(0))
+                                   Assert.Contains("Make sure you have a youtube url in this box", Ui.Messages(1))
+                                   Assert.Equal(shown, youtube.wb1.Url)
+                                   youtube.Close()
+                               End Sub)
+               End Sub)
+    End Sub
+End Class
