@@ -2,12 +2,6 @@
 ''' The browsing jobs, run from the main window through the tabs as the program joins them.
 ''' </summary>
 Public Class BrowsingTests
-    Private ReadOnly Property Main As Ibrowser
-        Get
-            Return Program.MyProject.Forms.Ibrowser
-        End Get
-    End Property
-
     ''' <summary>Opens the address in a new tab, as a link opened in a new tab does.</summary>
     Private Function NewTab(url As String) As frminvbrowser
         Dim tab As New frminvbrowser
@@ -22,7 +16,7 @@ Public Class BrowsingTests
                    Dim tab = NewTab(Site.Page("/start.html", "Start"))
                    For Each time In {1, 2}
                        Main.cburl.Text = url
-                       Raise.Key(Main.cburl.ComboBox, Keys.Enter)
+                       Raise.On(Main.cburl.ComboBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
                    Next
                    Assert.Equal("Typed Page", Main.tc.SelectedTab.Text)
                    Assert.Equal("Typed Page - SolroRex", Main.Text)
@@ -53,7 +47,7 @@ Public Class BrowsingTests
                    Program.Settings.startpage = Site.Page("/home.html", "Home")
                    Dim first = NewTab(Site.Page("/one.html", "One"))
                    Dim count = Main.tc.TabPages.Count
-                   Raise.Fire(first.wb, "PreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Control Or Keys.T))
+                   Raise.On(first.wb, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Control Or Keys.T))
                    Assert.Equal(count + 1, Main.tc.TabPages.Count)
                    Dim second = DirectCast(Main.tc.SelectedForm, frminvbrowser)
                    Assert.Equal("Home", second.wb.DocumentTitle)
@@ -74,10 +68,10 @@ Public Class BrowsingTests
                    IbrowserManager.Navigate(Site.Page("/b.html", "Page B", "<p>B</p>"))
                    Assert.True(travel.BackEnabled)
                    Assert.False(travel.ForwardEnabled)
-                   Raise.Fire(back, "Click", EventArgs.Empty)
+                   Raise.On(back, "OnClick")
                    Assert.Equal("Page A", tab.wb.DocumentTitle)
                    Assert.True(travel.ForwardEnabled)
-                   Raise.Fire(forward, "Click", EventArgs.Empty)
+                   Raise.On(forward, "OnClick")
                    Assert.Equal("Page B", tab.wb.DocumentTitle)
                    Raise.Pointer(tab.wb, "P", MouseButtons.Right)
                    tab.mnuback.PerformClick()
@@ -129,7 +123,7 @@ Public Class BrowsingTests
                                End Sub
                    Dim first = popper()
                    opens(first, "SPAN", False)
-                   Raise.Fire(first.InfoBar.Controls(0), "Click", EventArgs.Empty)
+                   Raise.On(first.InfoBar.Controls(0), "OnClick")
                    Assert.True(first.PopupCM.Visible)
                    first.TemporarilyAllowPopupsFromThisSiteTool.PerformClick()
                    Assert.False(first.InfoBar.Visible)
@@ -217,12 +211,12 @@ Public Class BrowsingTests
         Ui.Run(Sub()
                    Dim tab = NewTab(Site.Page("/tags.html", "Tags", "<p>para</p>"))
                    Dim f11 As New PreviewKeyDownEventArgs(Keys.F11)
-                   Raise.Fire(tab.wb, "PreviewKeyDown", f11)
+                   Raise.On(tab.wb, "OnPreviewKeyDown", f11)
                    Assert.False(Main.Toolbar1.Visible)
                    Assert.False(Main.Toolbar2.Visible)
                    Assert.False(Main.mediaplayer.Visible)
-                   Raise.Fire(tab.wb, "PreviewKeyDown", f11)
-                   Raise.Fire(tab.wb, "PreviewKeyDown", f11)
+                   Raise.On(tab.wb, "OnPreviewKeyDown", f11)
+                   Raise.On(tab.wb, "OnPreviewKeyDown", f11)
                    Assert.True(Main.Toolbar1.Visible)
                    Assert.True(Main.mediaplayer.Visible)
                    Main.ShowTagsTool.PerformClick()

@@ -1,28 +1,39 @@
 ''' <summary>
-''' Raises a control's events as a user's key, click or pointer would, through its protected
-''' On... methods.
+''' What the tests do to the windows that a control does not offer publicly.
 ''' </summary>
 Public Module Raise
-    Public Sub Fire(target As Object, name As String, e As EventArgs)
-        Dim method = target.GetType.GetMethod("On" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType}, Nothing)
-        method.Invoke(target, {e})
+    ''' <summary>
+    ''' Calls the control's protected OnXxx method, as the control itself does when the user acts,
+    ''' e.g. [On](list, "OnDoubleClick") or [On](box, "OnKeyDown", New KeyEventArgs(Keys.Enter)).
+    ''' </summary>
+    Public Sub [On](target As Object, method As String, Optional e As EventArgs = Nothing)
+        If e Is Nothing Then e = EventArgs.Empty
+        target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public,
+                                   Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
-    Public Sub Key(target As Object, keys As Keys)
-        Fire(target, "KeyDown", New KeyEventArgs(keys))
-    End Sub
-
-    Public Sub DoubleClick(target As Control)
-        Fire(target, "DoubleClick", EventArgs.Empty)
-    End Sub
-
-    ''' <summary>Moves the pointer over the page's first element with the tag, then acts with the button.</summary>
-    Public Sub Pointer(wb As WebBrowser, tag As String, Optional button As MouseButtons = MouseButtons.None, Optional index As Integer = 0)
-        Dim box = wb.Document.GetElementsByTagName(tag)(index).OffsetRectangle
+    ''' <summary>Moves the pointer over the page's element with the tag, then acts with the button.</summary>
+    Public Sub Pointer(wb As WebBrowser, tag As String, Optional button As MouseButtons = MouseButtons.None)
+        Dim box = wb.Document.GetElementsByTagName(tag)(0).OffsetRectangle
         Dim surface = wb.Controls(0)
         Dim at As New MouseEventArgs(button, 1, box.X + 2, box.Y + 2, 0)
-        Fire(surface, "MouseMove", at)
-        If button = MouseButtons.Left Then Fire(surface, "MouseClick", at)
-        If button = MouseButtons.Right Then Fire(surface, "MouseUp", at)
+        [On](surface, "OnMouseMove", at)
+        If button = MouseButtons.Left Then [On](surface, "OnMouseClick", at)
+        If button = MouseButtons.Right Then [On](surface, "OnMouseUp", at)
     End Sub
+End Module
+
+''' <summary>What the tests start from.</summary>
+Public Module Given
+    ''' <summary>The main window, from which each job starts.</summary>
+    Public ReadOnly Property Main As Ibrowser
+        Get
+            Return Program.MyProject.Forms.Ibrowser
+        End Get
+    End Property
+
+    ''' <summary>A new empty folder; its path ends in "/", as the program's folders end in "\".</summary>
+    Public Function Folder() As String
+        Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName & "/"
+    End Function
 End Module

@@ -2,12 +2,6 @@
 ''' Slips that gave wrong results: each test fails with the slip back in place.
 ''' </summary>
 Public Class SlipTests
-    Private ReadOnly Property Main As Ibrowser
-        Get
-            Return Program.MyProject.Forms.Ibrowser
-        End Get
-    End Property
-
     <Fact>
     Public Sub EachThemeButtonSetsOnlyItsOwnFlag()
         Ui.Run(Sub()
@@ -30,7 +24,7 @@ Public Class SlipTests
     <Fact>
     Public Sub AnsweringNoToTheMultiDownloadPromptLeavesTheFirstBarAlone()
         Ui.Run(Sub()
-                   Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName & "/"
+                   Dim folder = Given.Folder
                    Dim multi = Program.MyProject.Forms.DLMulti
                    multi.Show()
                    multi.txtsaveto.Text = folder
@@ -49,7 +43,7 @@ Public Class SlipTests
     <Fact>
     Public Sub MusicLibraryKeepsItsPlaylistOnlyAtAStoredPath()
         Ui.Run(Sub()
-                   Dim folder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)).FullName
+                   Dim folder = Given.Folder
                    IO.File.WriteAllText(IO.Path.Combine(folder, "song.mp3"), "")
                    Program.Settings.MusicLocation = folder
                    Dim fill = Sub()

@@ -45,7 +45,7 @@ Public Module Ui
 
     Private Sub Start()
         Program.Settings.Reset()
-        ' As the main window's Load makes them, since the tabs add to them unchecked.
+        ' The lists the main window makes at its start, which the program adds to unchecked.
         Program.Settings.URLHistory = New Specialized.StringCollection
         Program.Settings.DLHistory = New Specialized.StringCollection
         Program.Settings.UnblockedSites = New Specialized.StringCollection
@@ -56,6 +56,8 @@ Public Module Ui
             answerTimer = New Timer With {.Interval = 50}
             AddHandler answerTimer.Tick, AddressOf AnswerMessageBoxes
             answerTimer.Start()
+            ' As the program's start does, the Windows user is the current one.
+            Program.User.InitializeWithWindowsUser()
             Program.MyProject.Forms.Ibrowser.Show()
             Pump()
         End If
@@ -63,13 +65,16 @@ Public Module Ui
     End Sub
 
     Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
-        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList
+        ' An answered box may stay listed a while; the Tag marks it answered.
+        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible AndAlso f.Tag Is Nothing).ToList
             If box.GetType.Name <> "MessageBoxForm" Then
                 ' Any other dialog (a file or folder chooser) is cancelled.
                 box.DialogResult = DialogResult.Cancel
                 Continue For
             End If
-            Messages.Add(CStr(box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+            ' Mono's message box draws its text itself and keeps it in a field of its own.
+            Messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)))
+            box.Tag = Answer
             Dim button = box.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = Answer)
             If button IsNot Nothing Then button.PerformClick() Else box.DialogResult = Answer
         Next
