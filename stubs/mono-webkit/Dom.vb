@@ -3,9 +3,6 @@
 ' Mono.WebBrowser.DOM.IDocument and IElement, with the members Mono's HtmlDocument and HtmlElement
 ' use for the program.
 
-Imports System.Linq
-Imports System.Text.RegularExpressions
-
 Namespace Mono.WebKit
 
   Friend Class Document

@@ -12,14 +12,6 @@
 ' members are what Mono sees; a member Mono asks for and nothing here has throws
 ' NotSupportedException, and subscribing to an event that is never raised here is accepted.
 
-Imports System.Reflection
-Imports System.Runtime.Remoting
-Imports System.Runtime.Remoting.Activation
-Imports System.Runtime.Remoting.Messaging
-Imports System.Runtime.Remoting.Proxies
-Imports System.Runtime.Remoting.Services
-Imports System.Text.RegularExpressions
-
 Namespace Mono.WebKit
 
   ''' <summary>

@@ -11,9 +11,6 @@
 ' pointer (what Document.GetElementFromPoint answers), raises the document's MouseMove, and sets the
 ' status to a link's address, or back to "Done" when the pointer leaves the link.
 
-Imports System.Linq
-Imports System.Text.RegularExpressions
-
 Namespace Mono.WebKit
 
   Friend Class Surface

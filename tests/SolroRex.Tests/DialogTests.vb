@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 
 ''' <summary>The settings and information dialogs of the tools menu and the History button.</summary>
 Public Class DialogTests

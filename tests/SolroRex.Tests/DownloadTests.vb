@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 
 ''' <summary>The dialogs that fetch from the web: downloads, favourites check, YouTube.</summary>
 Public Class DownloadTests

@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-Imports WMPLib
 
 ''' <summary>The music library and the mini player, and the main window's player they drive.</summary>
 Public Class MusicTests
