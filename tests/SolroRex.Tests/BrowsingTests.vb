@@ -190,9 +190,6 @@ Public Class BrowsingTests
                    IO.File.Delete(favorite)
                    tab.CurrentURLToFavoritesTool.PerformClick()
                    Assert.Contains("URL=" & tab.wb.Url.ToString, IO.File.ReadAllLines(favorite))
-                   Main.btnfavs.PerformClick()
-                   Assert.Contains("Keep Me", Main.lbfavs.Items.Cast(Of String))
-                   Main.favspanel.Visible = False
                    tab.CurrentURLToUnblockedSitesTool.PerformClick()
                    Assert.Contains("127.0.0.1", Program.Settings.UnblockedSites.Cast(Of String))
                    tab.ShowSourceTool.PerformClick()

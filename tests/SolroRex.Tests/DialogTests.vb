@@ -1,4 +1,3 @@
-
 ''' <summary>The settings and information dialogs of the tools menu and the History button.</summary>
 Public Class DialogTests
     Private Shared Function Items(list As ListBox) As IEnumerable(Of String)

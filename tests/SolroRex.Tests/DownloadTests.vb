@@ -1,4 +1,3 @@
-
 ''' <summary>The dialogs that fetch from the web: downloads, favourites check, YouTube.</summary>
 Public Class DownloadTests
     <Fact>

@@ -1,4 +1,3 @@
-
 ''' <summary>The music library and the mini player, and the main window's player they drive.</summary>
 Public Class MusicTests
     ''' <summary>A folder of songs, a.mp3 (1 s), b.mp3 (2 s) and sub/c.wma, and a note.</summary>
