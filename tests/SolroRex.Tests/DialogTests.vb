@@ -162,7 +162,8 @@ Public Class DialogTests
                    choose(2, 1, Site.Url("home.html"))
                    Assert.Equal(Site.Url("home.html"), Program.Settings.startpage)
 
-                   ' Ctrl+T in the page opens a new tab at the home page.
+                   ' Ctrl+T in a new tab's page opens another tab at the home page.
+                   IbrowserManager.AddTab(New frminvbrowser, Site.Url("away.html"))
                    Dim tabs = Main.tc.TabPages.Count
                    Raise.On(IbrowserManager.CurrentWB, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Control Or Keys.T))
                    Assert.Equal(tabs + 1, Main.tc.TabPages.Count)
