@@ -1,3 +1,5 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs each test on one thread that owns every window, as the program's own thread would, and
 ''' answers the message boxes the program shows.
