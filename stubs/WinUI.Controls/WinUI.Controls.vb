@@ -82,12 +82,6 @@ Namespace WinUI.Controls
                     Return Nothing
                 End Get
             End Property
-
-            Public ReadOnly Property Count As Integer
-                Get
-                    Return _owner.Controls.Count
-                End Get
-            End Property
         End Class
     End Class
 

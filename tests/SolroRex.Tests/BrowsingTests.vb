@@ -46,9 +46,9 @@ Public Class BrowsingTests
         Ui.Run(Sub()
                    Program.Settings.startpage = Site.Page("/home.html", "Home")
                    Dim first = NewTab(Site.Page("/one.html", "One"))
-                   Dim count = Main.tc.TabPages.Count
+                   Dim count = Main.tc.TabCount
                    Raise.On(first.wb, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Control Or Keys.T))
-                   Assert.Equal(count + 1, Main.tc.TabPages.Count)
+                   Assert.Equal(count + 1, Main.tc.TabCount)
                    Dim second = DirectCast(Main.tc.SelectedForm, frminvbrowser)
                    Assert.Equal("Home", second.wb.DocumentTitle)
                    Assert.Same(second.wb, IbrowserManager.CurrentWB)
@@ -116,9 +116,9 @@ Public Class BrowsingTests
                    Dim body = "<span onclick=""window.open('" & popup & "')"">Offer</span><a href=""" & popup & """ target=""_blank"">Blank</a>"
                    Dim popper = Function() NewTab(Site.Page("/popper.html", "Popper", body))
                    Dim opens = Sub(tab As frminvbrowser, tag As String, opened As Boolean)
-                                   Dim count = Main.tc.TabPages.Count
+                                   Dim count = Main.tc.TabCount
                                    Raise.Pointer(tab.wb, tag, MouseButtons.Left)
-                                   Assert.Equal(count - CInt(opened), Main.tc.TabPages.Count)
+                                   Assert.Equal(count - CInt(opened), Main.tc.TabCount)
                                    Assert.Equal(Not opened, tab.InfoBar.Visible)
                                End Sub
                    Dim first = popper()
@@ -158,7 +158,7 @@ Public Class BrowsingTests
                    Dim source = Site.Serve("/picture.gif", picture.ToArray)
                    Dim body = "<a href=""" & target & """>Plain</a><p><a href=""" & target & """><font>Styled</font></a></p><img src=""picture.gif"" alt=""pic"">"
                    Dim tab = NewTab(Site.Page("/links.html", "Links", body))
-                   Dim count = Main.tc.TabPages.Count
+                   Dim count = Main.tc.TabCount
                    For Each tag In {"A", "FONT"}
                        Main.tc.SelectedTab = Main.tc.TabPages(tab)
                        Raise.Pointer(tab.wb, "IMG")
@@ -178,7 +178,7 @@ Public Class BrowsingTests
                    Assert.True(Clipboard.ContainsImage)
                    tab.mnuopennewtab.PerformClick()
                    Assert.Equal(source, IbrowserManager.CurrentWB.Url.ToString)
-                   Assert.Equal(count + 3, Main.tc.TabPages.Count)
+                   Assert.Equal(count + 3, Main.tc.TabCount)
                End Sub)
     End Sub
 

@@ -164,9 +164,9 @@ Public Class DialogTests
 
                    ' Ctrl+T in a new tab's page opens another tab at the home page.
                    IbrowserManager.AddTab(New frminvbrowser, Site.Url("away.html"))
-                   Dim tabs = Main.tc.TabPages.Count
+                   Dim tabs = Main.tc.TabCount
                    Raise.On(IbrowserManager.CurrentWB, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Control Or Keys.T))
-                   Assert.Equal(tabs + 1, Main.tc.TabPages.Count)
+                   Assert.Equal(tabs + 1, Main.tc.TabCount)
                    Assert.Equal(Site.Url("home.html"), IbrowserManager.CurrentWB.Url.ToString)
                End Sub)
     End Sub

@@ -4,7 +4,7 @@ Public Class MainWindowTests
     Public Sub MainWindowOpensOneTabWithTheCurrentBrowser()
         Ui.Run(Sub()
                    Assert.Same(Main, IbrowserManager.MainForm)
-                   Assert.True(Main.tc.TabPages.Count >= 1)
+                   Assert.True(Main.tc.TabCount >= 1)
                    Dim tab = DirectCast(Main.tc.SelectedForm, frminvbrowser)
                    Assert.Same(tab.wb, IbrowserManager.CurrentWB)
                End Sub)
