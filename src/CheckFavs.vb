@@ -16,7 +16,7 @@ Public Class CheckFavs
         Else
             Me.Icon = My.Resources.ZalsaTroicon
         End If
-        Dim favfolder As String = Environment.GetFolderPath(Environment.SpecialFolder.Favorites)
+        Dim favfolder As String = InvBrowser.FavoritesFolder
         ' DoWork runs off the UI thread, and its progress and completion events come back on it,
         ' so only those handlers touch controls.
         BackgroundWorker.RunWorkerAsync(favfolder)

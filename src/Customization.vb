@@ -214,7 +214,7 @@ Public Class Customization
         MsgBox("ZalsaTro toolbars are now green!")
     End Sub
 
-    Private Sub GradientToolbar(ByVal Toolbar As ToolStrip)
+    Friend Shared Sub GradientToolbar(ByVal Toolbar As ToolStrip)
         ' The bitmap is sized to the toolbar at the moment of the call, so a toolbar resized later
         ' keeps an image of the old size. A zero width or height makes the Bitmap constructor
         ' throw an ArgumentException.
@@ -236,7 +236,7 @@ Public Class Customization
     ''' <summary>
     ''' Same rules as GradientToolbar, with Color.Blue on top fading to Color.MediumAquamarine.
     ''' </summary>
-    Private Sub GradientToolbar2(ByVal Toolbar As ToolStrip)
+    Friend Shared Sub GradientToolbar2(ByVal Toolbar As ToolStrip)
         Dim bmpblue As New Bitmap(Toolbar.Width, Toolbar.Height)  'new empty bitmap to draw to and set as background
         Dim startPoint = New Point(0, 0)
         Dim endPoint = New Point(0, bmpblue.Height)
@@ -250,7 +250,7 @@ Public Class Customization
     ''' <summary>
     ''' Same rules as GradientToolbar, with Color.Red on top fading to Color.Maroon.
     ''' </summary>
-    Private Sub GradientToolbar3(ByVal Toolbar As ToolStrip)
+    Friend Shared Sub GradientToolbar3(ByVal Toolbar As ToolStrip)
         Dim bmpred As New Bitmap(Toolbar.Width, Toolbar.Height)  'new empty bitmap to draw to and set as background
         Dim startPoint = New Point(0, 0)
         Dim endPoint = New Point(0, bmpred.Height)
@@ -265,7 +265,7 @@ Public Class Customization
     ''' Green gradient for a StatusStrip, with the same sizing and ownership rules as
     ''' GradientToolbar.
     ''' </summary>
-    Private Sub GradientStatusStrip(ByVal Toolbar As StatusStrip)
+    Friend Shared Sub GradientStatusStrip(ByVal Toolbar As StatusStrip)
         Dim bmpgreen As New Bitmap(Toolbar.Width, Toolbar.Height)  'new empty bitmap to draw to and set as background
         Dim startPoint = New Point(0, 0)
         Dim endPoint = New Point(0, bmpgreen.Height)
@@ -279,7 +279,7 @@ Public Class Customization
     ''' <summary>
     ''' Blue gradient for a StatusStrip, matching GradientToolbar2.
     ''' </summary>
-    Private Sub GradientStatusStrip2(ByVal Toolbar As StatusStrip)
+    Friend Shared Sub GradientStatusStrip2(ByVal Toolbar As StatusStrip)
         Dim bmpblue As New Bitmap(Toolbar.Width, Toolbar.Height)  'new empty bitmap to draw to and set as background
         Dim startPoint = New Point(0, 0)
         Dim endPoint = New Point(0, bmpblue.Height)
@@ -293,7 +293,7 @@ Public Class Customization
     ''' <summary>
     ''' Red gradient for a StatusStrip, matching GradientToolbar3.
     ''' </summary>
-    Private Sub GradientStatusStrip3(ByVal Toolbar As StatusStrip)
+    Friend Shared Sub GradientStatusStrip3(ByVal Toolbar As StatusStrip)
         Dim bmpred As New Bitmap(Toolbar.Width, Toolbar.Height)  'new empty bitmap to draw to and set as background
         Dim startPoint = New Point(0, 0)
         Dim endPoint = New Point(0, bmpred.Height)
@@ -308,7 +308,7 @@ Public Class Customization
     ''' Green gradient for the travel button control, sized from its own Width and Height at the
     ''' time of the call.
     ''' </summary>
-    Private Sub GradientTravelbutton(ByVal Travelbutton As ToolStripTravelButton)
+    Friend Shared Sub GradientTravelbutton(ByVal Travelbutton As ToolStripTravelButton)
         Dim bmpgreen As New Bitmap(Travelbutton.Width, Travelbutton.Height)  'new empty bitmap to draw to and set as background
         Dim startPoint = New Point(0, 0)
         Dim endPoint = New Point(0, bmpgreen.Height)
@@ -322,7 +322,7 @@ Public Class Customization
     ''' <summary>
     ''' Blue gradient for the travel button control, matching GradientToolbar2.
     ''' </summary>
-    Private Sub GradientTravelbutton2(ByVal Travelbutton As ToolStripTravelButton)
+    Friend Shared Sub GradientTravelbutton2(ByVal Travelbutton As ToolStripTravelButton)
         Dim bmpblue As New Bitmap(Travelbutton.Width, Travelbutton.Height)  'new empty bitmap to draw to and set as background
         Dim startPoint = New Point(0, 0)
         Dim endPoint = New Point(0, bmpblue.Height)
@@ -336,7 +336,7 @@ Public Class Customization
     ''' <summary>
     ''' Red gradient for the travel button control, matching GradientToolbar3.
     ''' </summary>
-    Private Sub GradientTravelbutton3(ByVal Travelbutton As ToolStripTravelButton)
+    Friend Shared Sub GradientTravelbutton3(ByVal Travelbutton As ToolStripTravelButton)
         Dim bmpred As New Bitmap(Travelbutton.Width, Travelbutton.Height)  'new empty bitmap to draw to and set as background
         Dim startPoint = New Point(0, 0)
         Dim endPoint = New Point(0, bmpred.Height)

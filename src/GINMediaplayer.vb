@@ -156,6 +156,7 @@ Public Class GINMediaplayer
             ibrowser.NextSongTool.Enabled = False
             ibrowser.PreviousSongTool.Enabled = False
         End If
+        btnplaylist_Click(sender, e)
     End Sub
 
 End Class

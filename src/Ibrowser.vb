@@ -42,9 +42,47 @@ Public Class Ibrowser
         IbrowserManager.AddTab(New frminvbrowser)
     End Sub
 
+    ''' <summary>
+    ''' The toolbar colour that Customization stores, painted at the start as its toolbar buttons
+    ''' paint it: once the window shows, as Mono sizes the status strip only then.
+    ''' </summary>
+    Private Sub Ibrowser_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If My.Settings.SilverToolbar Then
+            Toolbar1.BackgroundImage = My.Resources.MNUSILVER
+            Toolbar2.BackgroundImage = My.Resources.MNUSILVER2
+            Toolbar3.BackgroundImage = My.Resources.MNUSILVER
+            Status.BackgroundImage = My.Resources.MNUSILVER2
+            TravelButtons.BackgroundImage = My.Resources.MNUSILVER
+            tc.BackHighColor = Color.Silver
+        ElseIf My.Settings.GreenToolbar Then
+            For Each bar In {Toolbar1, Toolbar2, Toolbar3} : Customization.GradientToolbar(bar) : Next
+            Customization.GradientStatusStrip(Status)
+            Customization.GradientTravelbutton(TravelButtons)
+            tc.BackHighColor = Color.MediumSeaGreen
+        ElseIf My.Settings.BlueToolbar Then
+            For Each bar In {Toolbar1, Toolbar2, Toolbar3} : Customization.GradientToolbar2(bar) : Next
+            Customization.GradientStatusStrip2(Status)
+            Customization.GradientTravelbutton2(TravelButtons)
+            tc.BackHighColor = Color.MediumBlue
+        Else
+            For Each bar In {Toolbar1, Toolbar2, Toolbar3} : Customization.GradientToolbar3(bar) : Next
+            Customization.GradientStatusStrip3(Status)
+            Customization.GradientTravelbutton3(TravelButtons)
+            tc.BackHighColor = Color.Maroon
+        End If
+    End Sub
+
     Private Sub tc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tc.SelectedIndexChanged
         Dim frm = TryCast(tc.SelectedForm, frminvbrowser)
-        If frm IsNot Nothing Then IbrowserManager.CurrentWB = frm.wb
+        If frm Is Nothing Then Exit Sub
+        ' The chosen tab shows here what its Load and page events showed while it was in front.
+        IbrowserManager.CurrentWB = frm.wb
+        TravelButtons.ButtonControl.DropDownMenu = frm.dropdownlist
+        TravelButtons.ButtonControl.BackEnabled = frm.wb.CanGoBack
+        TravelButtons.ButtonControl.ForwardEnabled = frm.wb.CanGoForward
+        If frm.wb.Url Is Nothing Then Exit Sub
+        cburl.Text = frm.wb.Url.ToString
+        Text = frm.wb.DocumentTitle & " - SolroRex"
     End Sub
 
     Private Sub cburl_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cburl.KeyDown
@@ -124,6 +162,8 @@ Public Class Ibrowser
     ''' Plays the playlist the music library saved, in its order or shuffled.
     ''' </summary>
     Private Sub PlaySavedPlaylist(ByVal shuffle As Boolean)
+        ' With no playlist file stored yet, the library asks for it.
+        If My.Settings.ZalsaTroPlaylist = "" Then MusicLibrary.Show() : Exit Sub
         Dim songs As New TreeView
         Dim serializer As New TreeViewSerializer
         serializer.DeserializeTreeView(songs, My.Settings.ZalsaTroPlaylist)
@@ -136,6 +176,9 @@ Public Class Ibrowser
         mediaplayer.currentPlaylist = playlist
         mediaplayer.Ctlcontrols.play()
         My.Settings.GotPlaylist = True
+        ' Next and Previous step a list of three songs or more.
+        NextSongTool.Enabled = order.Count > 2
+        PreviousSongTool.Enabled = order.Count > 2
     End Sub
 
     Private Sub NextSongTool_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NextSongTool.Click

@@ -62,11 +62,24 @@ Public Class InvBrowser
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
+    ''' <summary>
+    ''' Mono hands out the document only once it is complete, so the engine announces it before
+    ''' Navigated: it is held until the page's Navigated and title have been raised, the order of
+    ''' .NET's WebBrowser.
+    ''' </summary>
+    Private completed As WebBrowserDocumentCompletedEventArgs
+
+    Protected Overrides Sub OnDocumentCompleted(e As WebBrowserDocumentCompletedEventArgs)
+        completed = e
+    End Sub
+
     Protected Overrides Sub OnNavigated(e As WebBrowserNavigatedEventArgs)
         MyBase.OnNavigated(e)
         OnDocumentTitleChanged(EventArgs.Empty)
         OnCanGoBackChanged(EventArgs.Empty)
         OnCanGoForwardChanged(EventArgs.Empty)
+        If completed IsNot Nothing Then MyBase.OnDocumentCompleted(completed)
+        completed = Nothing
     End Sub
 
     ''' <summary>

@@ -429,7 +429,7 @@ Public Class frminvbrowser
         mnulink.Enabled = False
       End If
     End If
-    If Ibrowser.slbstatus.Text = "Done" Then OpenLinkNewTabTool.Enabled = False
+    If Ibrowser.slbstatus.Text = "Done" Then mnuopenimagelinknewtab.Enabled = False
 
     If My.Settings.Music Then
       MusicToolsTool.Enabled = True

@@ -148,7 +148,7 @@ Namespace AxWMPLib
 
         Friend Sub SetState(state As WMPLib.WMPPlayState)
             _playState = state
-            Text = IO.Path.GetFileName(currentMedia.sourceURL) & " - " & state.ToString().Substring(4)
+            Text = IO.Path.GetFileName(currentMedia.sourceURL) & " - " & state.ToString().Substring(5)
             Invalidate()
         End Sub
 

@@ -192,9 +192,16 @@ Namespace Mono.WebKit
     ''' Mono's Control.OnEnabledChanged calls Refresh to repaint, which on a WebBrowser reloads the
     ''' page, so every modal dialog would reload every page. A user can't refresh a disabled page:
     ''' a reload asked for while the control is disabled, or as it is enabled again, is that repaint.
+    ''' Mono marked the document not ready before asking: the page is handed back as it was.
     ''' </summary>
     Public Sub Reload(opt As ReloadOption)
-      If Host IsNot Nothing AndAlso Not (Host.Enabled AndAlso WasEnabled) Then WasEnabled = Host.Enabled : Return
+      If Host IsNot Nothing AndAlso Not (Host.Enabled AndAlso WasEnabled) Then
+        WasEnabled = Host.Enabled
+        If Page Is Nothing Then Return
+        GetType(WebBrowserBase).GetField("documentReady", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Host, True)
+        Dim made = DirectCast(Host, System.Windows.Forms.WebBrowser).Document
+        Return
+      End If
       If Pos >= 0 Then Open(History(Pos), Pos)
     End Sub
 
@@ -254,17 +261,21 @@ Namespace Mono.WebKit
     ''' <summary>
     ''' A page asks for a new window: the status shows its address first, as the program reads the
     ''' address from there. Whoever handles NewWindow opens it; this engine has one window only.
+    ''' Once it is handed on, the status shows again what is under the pointer.
     ''' </summary>
     Friend Sub OpenWindow(url As String)
       SetStatus(url)
       NewWindowHandlers?.Invoke(Me, New CreateNewWindowEventArgs(False))
+      SetStatus(If(Surface.Shown = "", "Done", Surface.Shown))
     End Sub
 
     ''' <summary>
-    ''' An address as loaded and reported: no scheme means http://, a rooted path means a file.
+    ''' An address as loaded and reported: no scheme means http://, a rooted path means a file, and
+    ''' an empty one is about:blank, as .NET's WebBrowser opens it.
     ''' </summary>
     Private Shared Function Normalize(url As String) As String
       url = url.Trim()
+      If url = "" Then url = "about:blank"
       If url.StartsWith("/") Then url = "file://" & url
       If Not Regex.IsMatch(url, "^(\w+://|about:|file:|mailto:|javascript:)", RegexOptions.IgnoreCase) Then url = "http://" & url
       If url.StartsWith("about:", StringComparison.OrdinalIgnoreCase) Then Return url.ToLowerInvariant()

@@ -29,7 +29,8 @@ Namespace Mono.WebKit
     Private ReadOnly LinkFont As New Font(FontFamily.GenericSansSerif, 10, FontStyle.Underline)
     Private Page As Document
     Private ReadOnly Pieces As New List(Of Piece)
-    Private Shown As String = ""
+    ''' <summary>The address of the link under the pointer, as the status shows it.</summary>
+    Friend Shown As String = ""
     ''' <summary>The element under the pointer at its last move, Nothing over blank space.</summary>
     Friend Hover As HtmlNode
 
@@ -117,8 +118,10 @@ Namespace Mono.WebKit
       PointAt(e.Location)
     End Sub
 
+    ''' <summary>A click in the page gives the browser the keyboard, as a page engine does.</summary>
     Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
       MyBase.OnMouseClick(e)
+      Engine.Host.Focus()
       If e.Button <> MouseButtons.Left OrElse Page Is Nothing Then Return
       PointAt(e.Location)
       Follow(Hover)

@@ -14,10 +14,12 @@ Public Class BrowsingTests
         Ui.Run(Sub()
                    Dim url = Site.Page("/typed.html", "Typed Page")
                    Dim tab = NewTab(Site.Page("/start.html", "Start"))
-                   For Each time In {1, 2}
-                       Main.cburl.Text = url
-                       Raise.On(Main.cburl.ComboBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-                   Next
+                   Dim typeIn = Sub(address As String)
+                                    Main.cburl.Text = address
+                                    Raise.On(Main.cburl.ComboBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                End Sub
+                   typeIn(url)
+                   typeIn(url)
                    Assert.Equal("Typed Page", Main.tc.SelectedTab.Text)
                    Assert.Equal("Typed Page - SolroRex", Main.Text)
                    Assert.Equal("Done", Main.slbstatus.Text)
@@ -27,6 +29,10 @@ Public Class BrowsingTests
                    Assert.Equal(1, Program.Settings.URLHistory.Cast(Of String).Count(Function(u) u = url))
                    Assert.Equal("127.0.0.1", Program.Settings.LastVisited)
                    Assert.NotNull(Main.tc.TabPages(tab).Icon)
+                   typeIn(Site.Url("missing.html"))
+                   Assert.Equal("SolroRex cannot display the webpage.", Main.Text)
+                   typeIn("")
+                   Assert.Equal("about:blank", tab.wb.Url.ToString)
                End Sub)
     End Sub
 
@@ -45,15 +51,25 @@ Public Class BrowsingTests
     Public Sub CtrlTOpensTheHomePageInANewTabAndChoosingATabMakesItCurrent()
         Ui.Run(Sub()
                    Program.Settings.startpage = Site.Page("/home.html", "Home")
-                   Dim first = NewTab(Site.Page("/one.html", "One"))
+                   Dim first = NewTab(Site.Page("/one.html", "One", "<p>one</p>"))
+                   Dim two = Site.Page("/two.html", "Two", "<p>two</p>")
+                   IbrowserManager.Navigate(two)
                    Dim count = Main.tc.TabCount
-                   Raise.On(first.wb, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Control Or Keys.T))
+                   ' Keys typed in the page after a click there, the address box having had them.
+                   Main.cburl.Focus()
+                   Raise.Pointer(first.wb, "P", MouseButtons.Left)
+                   Raise.Press(Keys.Control Or Keys.T)
                    Assert.Equal(count + 1, Main.tc.TabCount)
                    Dim second = DirectCast(Main.tc.SelectedForm, frminvbrowser)
                    Assert.Equal("Home", second.wb.DocumentTitle)
                    Assert.Same(second.wb, IbrowserManager.CurrentWB)
+                   Assert.False(Main.TravelButtons.ButtonControl.BackEnabled)
                    Main.tc.SelectedTab = Main.tc.TabPages(first)
                    Assert.Same(first.wb, IbrowserManager.CurrentWB)
+                   Assert.Equal(two, Main.cburl.Text)
+                   Assert.Equal("Two - SolroRex", Main.Text)
+                   Assert.True(Main.TravelButtons.ButtonControl.BackEnabled)
+                   Assert.Same(first.dropdownlist, Main.TravelButtons.ButtonControl.DropDownMenu)
                End Sub)
     End Sub
 
@@ -120,6 +136,7 @@ Public Class BrowsingTests
                                    Raise.Pointer(tab.wb, tag, MouseButtons.Left)
                                    Assert.Equal(count - CInt(opened), Main.tc.TabCount)
                                    Assert.Equal(Not opened, tab.InfoBar.Visible)
+                                   If Not opened Then Assert.Equal("Done", Main.slbstatus.Text)
                                End Sub
                    Dim first = popper()
                    opens(first, "SPAN", False)
@@ -131,6 +148,7 @@ Public Class BrowsingTests
 
                    Dim second = popper()
                    opens(second, "SPAN", False)
+                   MsgBox("A dialog disables the windows a while.")
                    second.AddSiteToUnblockedSites.PerformClick()
                    Assert.Contains("127.0.0.1", Program.Settings.UnblockedSites.Cast(Of String))
                    Assert.Equal("Pop-up", IbrowserManager.CurrentWB.DocumentTitle)
@@ -173,6 +191,7 @@ Public Class BrowsingTests
                    Main.tc.SelectedTab = Main.tc.TabPages(tab)
                    Raise.Pointer(tab.wb, "IMG", MouseButtons.Right)
                    Assert.False(tab.OpenNewTabTool.Enabled)
+                   Assert.False(tab.mnuopenimagelinknewtab.Enabled)
                    Assert.True(tab.mnucopyimgtool.Enabled)
                    tab.mnucopyimgtool.PerformClick()
                    Assert.True(Clipboard.ContainsImage)

@@ -188,28 +188,42 @@ Public Class DialogTests
                    Assert.Equal({False, False, False}, {Program.Settings.ZalsaTroRed, Program.Settings.ZalsaTroBlue, Program.Settings.ZalsaTroGreen})
 
                    ' Each gradient starts at its colour on the top row.
+                   Dim painted = Sub(window As Ibrowser, colour As Color)
+                                     For Each image In {window.Toolbar1.BackgroundImage, window.Toolbar2.BackgroundImage, window.Toolbar3.BackgroundImage, window.Status.BackgroundImage, window.TravelButtons.BackgroundImage}
+                                         Dim top = DirectCast(image, Bitmap).GetPixel(0, 0)
+                                         Assert.InRange(Math.Abs(CInt(top.R) - colour.R) + Math.Abs(CInt(top.G) - colour.G) + Math.Abs(CInt(top.B) - colour.B), 0, 12)
+                                     Next
+                                 End Sub
                    Dim toolbars = {(custom.btngreentool, Color.Green), (custom.btnbluetool, Color.Blue), (custom.btnredtool, Color.Red)}
                    For Each toolbar In toolbars
                        toolbar.Item1.PerformClick()
-                       For Each image In {Main.Toolbar1.BackgroundImage, Main.Toolbar2.BackgroundImage, Main.Toolbar3.BackgroundImage, Main.Status.BackgroundImage, Main.TravelButtons.BackgroundImage}
-                           Dim top = DirectCast(image, Bitmap).GetPixel(0, 0)
-                           Assert.InRange(Math.Abs(CInt(top.R) - toolbar.Item2.R) + Math.Abs(CInt(top.G) - toolbar.Item2.G) + Math.Abs(CInt(top.B) - toolbar.Item2.B), 0, 12)
-                       Next
+                       painted(Main, toolbar.Item2)
                    Next
+                   ' The next start paints the colour chosen last.
+                   custom.btngreentool.PerformClick()
+                   Program.Settings.startpage = "about:blank"
+                   Dim restarted As New Ibrowser
+                   restarted.Show()
+                   Ui.Pump()
+                   restarted.Close()
+                   IbrowserManager.MainForm = Main
+                   IbrowserManager.CurrentWB = DirectCast(Main.tc.SelectedForm, frminvbrowser).wb
+                   painted(restarted, Color.Green)
+                   Assert.Equal(Color.MediumSeaGreen, restarted.tc.BackHighColor)
                    custom.btnsilver.PerformClick()
                    Assert.True(Program.Settings.SilverToolbar)
                    Assert.Same(Res("MNUSILVER"), Main.Toolbar1.BackgroundImage)
                    Assert.Same(Res("MNUSILVER2"), Main.Status.BackgroundImage)
                    Assert.Same(Res("MNUSILVER"), Main.TravelButtons.BackgroundImage)
                    Assert.Equal(Color.Silver, Main.tc.BackHighColor)
-                   Assert.Equal(8, Ui.Messages.Count)
+                   Assert.Equal(9, Ui.Messages.Count)
                    custom.Close()
                    Program.MyProject.Forms.About = Nothing
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub QuickLinksAddsAndRemoves()
+    Public Sub QuickLinksAddsRemovesAndKeepsThemWithTheSettings()
         Ui.Run(Sub()
                    Main.QuickLinksTool.PerformClick()
                    Dim links = Program.MyProject.Forms.QuickLinks
@@ -228,6 +242,12 @@ Public Class DialogTests
                        Assert.DoesNotContain("Zeta", list)
                    Next
                    links.Close()
+                   ' Written and read back as at the next start: the link, and the defaults never set.
+                   Program.Settings.Save()
+                   Program.Settings.Reload()
+                   Assert.Contains("Alpha", Program.Settings.QuickLinks.Cast(Of String))
+                   Assert.Equal("http://www.google.com/", Program.Settings.startpage)
+                   Assert.Contains(".zip", Program.Settings.DLTypes.Cast(Of String))
                End Sub)
     End Sub
 

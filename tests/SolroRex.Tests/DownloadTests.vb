@@ -115,17 +115,14 @@ Public Class DownloadTests
     <Fact>
     Public Sub CheckFavsListsEachFavouritesStatus()
         Ui.Run(Sub()
-                   Dim folder = Given.Folder()
-                   IO.File.WriteAllText(folder & "good.url", "[InternetShortcut]" & vbCrLf & "URL=" & Site.Url("page.html") & vbCrLf)
-                   IO.File.WriteAllText(folder & "gone.url", "[InternetShortcut]" & vbCrLf & "URL=" & Site.Url("missing.html") & vbCrLf)
-                   IO.File.WriteAllText(folder & "notes.txt", "URL=" & Site.Url("other.html"))
+                   Dim files = {"good.url", "gone.url", "notes.txt"}.Select(Function(name) IO.Path.Combine(InvBrowser.FavoritesFolder, name)).ToArray
+                   IO.File.WriteAllText(files(0), "[InternetShortcut]" & vbCrLf & "URL=" & Site.Url("page.html") & vbCrLf)
+                   IO.File.WriteAllText(files(1), "[InternetShortcut]" & vbCrLf & "URL=" & Site.Url("missing.html") & vbCrLf)
+                   IO.File.WriteAllText(files(2), "URL=" & Site.Url("other.html"))
                    Main.CheckFavsTool.PerformClick()
                    Dim check = Program.MyProject.Forms.CheckFavs
-                   ' Load hands over the Favorites folder, which Mono does not have; then this one.
-                   Ui.WaitFor(Function() Not check.BackgroundWorker.IsBusy)
-                   Ui.Messages.Clear()
-                   check.BackgroundWorker.RunWorkerAsync(folder.TrimEnd("/"c))
                    Ui.WaitFor(Function() Ui.Messages.Count = 1)
+                   Array.ForEach(files, AddressOf IO.File.Delete)
                    Assert.Equal({"ZalsaTro has checked all your favorites!"}, Ui.Messages)
                    Assert.Equal({Site.Url("missing.html") & " - Error 404", Site.Url("page.html") & " - OK"},
                                 check.lbfavs.Items.Cast(Of String).OrderBy(Function(s) s))

@@ -46,6 +46,12 @@ Public Class MainWindowTests
     <Fact>
     Public Sub SavedPlaylistPlaysInOrderOrShuffledAndSteps()
         Ui.Run(Sub()
+                   ' With no playlist file stored yet, the library opens to ask for one.
+                   Program.Settings.MusicLocation = Given.Folder
+                   Main.StartAutoSavedPlaylist.Enabled = True
+                   Main.StartAutoSavedPlaylist.PerformClick()
+                   Assert.True(Program.MyProject.Forms.MusicLibrary.Visible)
+                   Program.MyProject.Forms.MusicLibrary.Close()
                    Dim songs = {"a.mp3", "b.mp3", "c.mp3", "d.mp3"}.Select(Function(n) Given.Folder & n).ToArray
                    Dim saved As New TreeView
                    saved.Nodes.AddRange(songs.Select(Function(s) New TreeNode(IO.Path.GetFileName(s)) With {.Tag = s}).ToArray)
@@ -58,7 +64,7 @@ Public Class MainWindowTests
                                                                              Return song
                                                                          End Function).ToArray
                    For Each item In {Main.StartAutoSavedPlaylist, Main.ShuffleAndStartAutoSavedPlaylistTool, Main.NextSongTool, Main.PreviousSongTool}
-                       item.Enabled = True
+                       item.Enabled = item Is Main.StartAutoSavedPlaylist OrElse item Is Main.ShuffleAndStartAutoSavedPlaylistTool
                    Next
                    Main.StartAutoSavedPlaylist.PerformClick()
                    Assert.Equal(WMPPlayState.wmppsPlaying, player.playState)

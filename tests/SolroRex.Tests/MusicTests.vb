@@ -79,9 +79,12 @@ Public Class MusicTests
                    Assert.Equal(folder & "b.mp3", player.currentMedia.sourceURL)
                    Assert.Equal(WMPPlayState.wmppsPlaying, player.playState)
                    Assert.EndsWith("b.mp3 - 00:02", mini.txtsong.Text)
+                   Assert.Equal("b.mp3 - Playing", player.Text)
 
                    mini.btnshufflendplay.PerformClick()
                    Assert.Equal(3, mini.tvsongs.Nodes.Count)
+                   Assert.Equal(3, player.currentPlaylist.count)
+                   Assert.Equal(WMPPlayState.wmppsPlaying, player.playState)
                    mini.btnplaylist.PerformClick()
                    Assert.Equal(3, player.currentPlaylist.count)
                    Dim order = Tags(mini.tvsongs.Nodes).ToList

@@ -12,6 +12,18 @@ Public Module Raise
                                    Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
+    ''' <summary>
+    ''' Presses the keys where the keyboard focus is: the focused control's ProcessCmdKey, as the
+    ''' message loop hands a key press on (no window manager here makes a window active for
+    ''' SendKeys).
+    ''' </summary>
+    Public Sub Press(keys As Keys)
+        Dim within As Func(Of Control, IEnumerable(Of Control)) = Function(c) {c}.Concat(c.Controls.Cast(Of Control).SelectMany(within))
+        Dim focused = within(Given.Main).Single(Function(c) c.Focused)
+        focused.GetType().GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(focused,
+            {Message.Create(focused.Handle, &H100, New IntPtr(keys And Keys.KeyCode), IntPtr.Zero), keys})
+    End Sub
+
     ''' <summary>Moves the pointer over the page's element with the tag, then acts with the button.</summary>
     Public Sub Pointer(wb As WebBrowser, tag As String, Optional button As MouseButtons = MouseButtons.None)
         Dim box = wb.Document.GetElementsByTagName(tag)(0).OffsetRectangle
