@@ -225,6 +225,12 @@ Public Class DialogTests
     <Fact>
     Public Sub QuickLinksAddsRemovesAndKeepsThemWithTheSettings()
         Ui.Run(Sub()
+                   ' As at a first start: no settings written yet (Mono keeps them in <company>/<program>_*).
+                   Dim data = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+                   For Each written In IO.Directory.GetDirectories(data).SelectMany(Function(company) IO.Directory.GetDirectories(company, "SolroRex.Tests_*"))
+                       IO.Directory.Delete(written, True)
+                   Next
+                   Program.Settings.Reload()
                    Main.QuickLinksTool.PerformClick()
                    Dim links = Program.MyProject.Forms.QuickLinks
                    Assert.Equal(Program.Settings.QuickLinks.Cast(Of String).OrderBy(Function(s) s), Items(links.lbcurrentlinks))
