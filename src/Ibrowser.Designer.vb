@@ -144,7 +144,6 @@ Partial Class Ibrowser
         '
         Me.Status.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.slbstatus, Me.lblElement, Me.progbar})
         Me.Status.Name = "Status"
-        Me.Status.Size = New System.Drawing.Size(1024, 23)
         Me.slbstatus.Name = "slbstatus"
         Me.slbstatus.Spring = True
         Me.slbstatus.TextAlign = System.Drawing.ContentAlignment.MiddleLeft

@@ -192,7 +192,8 @@ Namespace Mono.WebKit
     ''' Mono's Control.OnEnabledChanged calls Refresh to repaint, which on a WebBrowser reloads the
     ''' page, so every modal dialog would reload every page. A user can't refresh a disabled page:
     ''' a reload asked for while the control is disabled, or as it is enabled again, is that repaint.
-    ''' Mono marked the document not ready before asking: the page is handed back as it was.
+    ''' Mono marked the document not ready before asking: the page is handed back as it was, its
+    ''' document made anew as after a load.
     ''' </summary>
     Public Sub Reload(opt As ReloadOption)
       If Host IsNot Nothing AndAlso Not (Host.Enabled AndAlso WasEnabled) Then

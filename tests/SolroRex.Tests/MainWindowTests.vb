@@ -63,9 +63,11 @@ Public Class MainWindowTests
                                                                              Main.NextSongTool.PerformClick()
                                                                              Return song
                                                                          End Function).ToArray
-                   For Each item In {Main.StartAutoSavedPlaylist, Main.ShuffleAndStartAutoSavedPlaylistTool, Main.NextSongTool, Main.PreviousSongTool}
-                       item.Enabled = item Is Main.StartAutoSavedPlaylist OrElse item Is Main.ShuffleAndStartAutoSavedPlaylistTool
-                   Next
+                   ' As the library's closing leaves them: Next and Previous wait for a playlist.
+                   Main.StartAutoSavedPlaylist.Enabled = True
+                   Main.ShuffleAndStartAutoSavedPlaylistTool.Enabled = True
+                   Main.NextSongTool.Enabled = False
+                   Main.PreviousSongTool.Enabled = False
                    Main.StartAutoSavedPlaylist.PerformClick()
                    Assert.Equal(WMPPlayState.wmppsPlaying, player.playState)
                    Assert.True(Program.Settings.GotPlaylist)
