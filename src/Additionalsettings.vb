@@ -128,6 +128,7 @@ Public Class Additionalsettings
                     Next
                 ElseIf cbOS.SelectedItem = "Windows 98/ME/2000/XP" Then
                     'Saves settings for current user on a non Windows Aero platform
+                    My.Settings.VistaComp = False
                     My.Settings.OSsettings = 0
                     My.Settings.User = txtuser.Text
                     If radenable2.Checked = True Then

@@ -39,6 +39,8 @@ Public Class CheckFavs
                 e.Cancel = True
                 Exit For
             End If
+            ' A file with no URL= line is reported by its name alone.
+            checking = Path.GetFileName(favorite)
             Using SR As StreamReader = New StreamReader(favorite)
                 Dim line As String
                 Do
@@ -48,12 +50,12 @@ Public Class CheckFavs
                         Try
                             Dim request As HttpWebRequest = DirectCast(WebRequest.Create(favsite), HttpWebRequest)
                             ' GetResponse throws for error statuses as well as network failures,
-                            ' so both end up in the Catch.
+                            ' so both end up in the Catch, which reports the cause.
                             Dim response As HttpWebResponse = DirectCast(request.GetResponse, HttpWebResponse)
                             checking = String.Format("{0} - {1}", favsite, response.StatusDescription)
                             response.Close()
                         Catch ex As Exception
-                            checking = String.Format("{0} - {1}", favsite, "Error 404")
+                            checking = String.Format("{0} - {1}", favsite, ex.Message)
                         End Try
                         ' Only the first URL= line of each file is tested.
                         Exit Do
@@ -75,6 +77,10 @@ Public Class CheckFavs
 
     Private Sub BackgroundWorker_Completed(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker.RunWorkerCompleted
         If e.Cancelled Then
+            Exit Sub
+        End If
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message)
             Exit Sub
         End If
         MsgBox("ZalsaTro has checked all your favorites!")

@@ -42,8 +42,8 @@ Public Class Customization
             End If
         End If
 
-        ' Only SilverToolbar and GreenToolbar are read here, and any other toolbar state disables
-        ' the blue button. btnredtool is not changed here.
+        ' Silver, green and blue are read in that order; with none of them set the toolbars are
+        ' red, as btnredtool_Click stores it.
         If My.Settings.SilverToolbar = True Then
             btnsilver.Enabled = False
             btngreentool.Enabled = True
@@ -53,10 +53,15 @@ Public Class Customization
                 btnsilver.Enabled = True
                 btngreentool.Enabled = False
                 btnbluetool.Enabled = True
-            Else
+            ElseIf My.Settings.BlueToolbar = True Then
                 btnsilver.Enabled = True
                 btngreentool.Enabled = True
                 btnbluetool.Enabled = False
+            Else
+                btnsilver.Enabled = True
+                btngreentool.Enabled = True
+                btnbluetool.Enabled = True
+                btnredtool.Enabled = False
             End If
 
         End If
@@ -75,6 +80,7 @@ Public Class Customization
         ' disposed.
         pbgreen.BackgroundImage = bmpgreen
         lgbTheme.Dispose()
+        grafTheme.Dispose()
 
         Dim bmpblue As New Bitmap(pbblue.Width, pbblue.Height)  'new empty bitmap to draw to and set as background
         Dim startPoint2 = New Point(0, 0)
@@ -85,6 +91,7 @@ Public Class Customization
         grafTheme2.FillRectangle(lgbTheme2, New Rectangle(0, 0, bmpblue.Width, bmpblue.Height))
         pbblue.BackgroundImage = bmpblue
         lgbTheme2.Dispose()
+        grafTheme2.Dispose()
 
         Dim bmpred As New Bitmap(pbred.Width, pbred.Height)  'new empty bitmap to draw to and set as background
         Dim startPoint3 = New Point(0, 0)
@@ -95,6 +102,7 @@ Public Class Customization
         grafTheme3.FillRectangle(lgbTheme3, New Rectangle(0, 0, bmpred.Width, bmpred.Height))
         pbred.BackgroundImage = bmpred
         lgbTheme3.Dispose()
+        grafTheme3.Dispose()
     End Sub
 
     ''' <summary>
@@ -228,9 +236,10 @@ Public Class Customization
         Dim grafTheme As Graphics = Graphics.FromImage(bmpgreen)
         grafTheme.FillRectangle(lgbTheme, New Rectangle(0, 0, bmpgreen.Width, bmpgreen.Height))
         ' The bitmap is not disposed here because the toolbar keeps drawing it as its background.
-        ' Only the brush is released once the fill is done.
+        ' The brush and the Graphics are released once the fill is done.
         Toolbar.BackgroundImage = bmpgreen
         lgbTheme.Dispose()
+        grafTheme.Dispose()
     End Sub
 
     ''' <summary>
@@ -245,6 +254,7 @@ Public Class Customization
         grafTheme.FillRectangle(lgbTheme, New Rectangle(0, 0, bmpblue.Width, bmpblue.Height))
         Toolbar.BackgroundImage = bmpblue
         lgbTheme.Dispose()
+        grafTheme.Dispose()
     End Sub
 
     ''' <summary>
@@ -259,6 +269,7 @@ Public Class Customization
         grafTheme.FillRectangle(lgbTheme, New Rectangle(0, 0, bmpred.Width, bmpred.Height))
         Toolbar.BackgroundImage = bmpred
         lgbTheme.Dispose()
+        grafTheme.Dispose()
     End Sub
 
     ''' <summary>
@@ -274,6 +285,7 @@ Public Class Customization
         grafTheme.FillRectangle(lgbTheme, New Rectangle(0, 0, bmpgreen.Width, bmpgreen.Height))
         Toolbar.BackgroundImage = bmpgreen
         lgbTheme.Dispose()
+        grafTheme.Dispose()
     End Sub
 
     ''' <summary>
@@ -288,6 +300,7 @@ Public Class Customization
         grafTheme.FillRectangle(lgbTheme, New Rectangle(0, 0, bmpblue.Width, bmpblue.Height))
         Toolbar.BackgroundImage = bmpblue
         lgbTheme.Dispose()
+        grafTheme.Dispose()
     End Sub
 
     ''' <summary>
@@ -302,6 +315,7 @@ Public Class Customization
         grafTheme.FillRectangle(lgbTheme, New Rectangle(0, 0, bmpred.Width, bmpred.Height))
         Toolbar.BackgroundImage = bmpred
         lgbTheme.Dispose()
+        grafTheme.Dispose()
     End Sub
 
     ''' <summary>
@@ -317,6 +331,7 @@ Public Class Customization
         grafTheme.FillRectangle(lgbTheme, New Rectangle(0, 0, bmpgreen.Width, bmpgreen.Height))
         Travelbutton.BackgroundImage = bmpgreen
         lgbTheme.Dispose()
+        grafTheme.Dispose()
     End Sub
 
     ''' <summary>
@@ -331,6 +346,7 @@ Public Class Customization
         grafTheme.FillRectangle(lgbTheme, New Rectangle(0, 0, bmpblue.Width, bmpblue.Height))
         Travelbutton.BackgroundImage = bmpblue
         lgbTheme.Dispose()
+        grafTheme.Dispose()
     End Sub
 
     ''' <summary>
@@ -345,6 +361,7 @@ Public Class Customization
         grafTheme.FillRectangle(lgbTheme, New Rectangle(0, 0, bmpred.Width, bmpred.Height))
         Travelbutton.BackgroundImage = bmpred
         lgbTheme.Dispose()
+        grafTheme.Dispose()
     End Sub
 
     Private Sub btnbluetool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnbluetool.Click

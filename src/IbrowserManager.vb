@@ -56,9 +56,10 @@ Public Class IbrowserManager
                 ImageSite = "http://" & ImageSite
             End If
 
-            Dim WebImage As New WebClient
-
-            Dim byteArray = WebImage.DownloadData(ImageSite)
+            Dim byteArray As Byte()
+            Using WebImage As New WebClient
+                byteArray = WebImage.DownloadData(ImageSite)
+            End Using
             ' The stream is left open because Image.FromStream needs it for the lifetime of the
             ' returned image.
             Dim MemoryIO As New MemoryStream(byteArray)
@@ -80,9 +81,10 @@ Public Class IbrowserManager
                 ImageSite = "http://" & ImageSite
             End If
 
-            Dim WebImage As New WebClient
-
-            Dim byteArray = WebImage.DownloadData(ImageSite)
+            Dim byteArray As Byte()
+            Using WebImage As New WebClient
+                byteArray = WebImage.DownloadData(ImageSite)
+            End Using
             Dim MemoryIO As New MemoryStream(byteArray)
 
 
@@ -104,9 +106,10 @@ Public Class IbrowserManager
                 ImageSite = "http://" & ImageSite
             End If
 
-            Dim WebImage As New WebClient
-
-            Dim byteArray = WebImage.DownloadData(ImageSite)
+            Dim byteArray As Byte()
+            Using WebImage As New WebClient
+                byteArray = WebImage.DownloadData(ImageSite)
+            End Using
             Dim MemoryIO As New MemoryStream(byteArray)
 
             Dim BMP As New Icon(MemoryIO)

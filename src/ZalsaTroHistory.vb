@@ -171,8 +171,11 @@ Public Class ZalsaTroHistory
         For Each line As String In My.Settings.TempFileExts
             'Loop every file in directory
             For Each filTempFiles In dirTempFiles.GetFiles("*" & line)
-                'Delete files
-                filTempFiles.Delete()
+                'Delete files; one still in use is left for the next time
+                Try
+                    filTempFiles.Delete()
+                Catch ex As IOException
+                End Try
             Next
         Next
 

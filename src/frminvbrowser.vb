@@ -223,11 +223,12 @@ Public Class frminvbrowser
         TempAllowPopupsTool.Checked = False
       End If
     End If
-    ' Substring match. Every entry overwrites the check, so the last entry in UnblockedSites
-    ' decides the final state.
+    ' Substring match. The first matching entry allows pop-ups; with none matching they are not
+    ' allowed.
     For Each unblocksite In My.Settings.UnblockedSites
       If e.Url.ToString.Contains(unblocksite) Then
         TempAllowPopupsTool.Checked = True
+        Exit For
       Else
         TempAllowPopupsTool.Checked = False
       End If
@@ -269,22 +270,23 @@ Public Class frminvbrowser
     For Each unblockedsites In My.Settings.UnblockedSites
       If wb.Url.ToString.Contains(unblockedsites) Then
         TempAllowPopupsTool.Checked = True
+        Exit For
       Else
         TempAllowPopupsTool.Checked = False
       End If
     Next
     ' The element under the mouse at the last move decides the case. Clicks on A, FONT or IMG
-    ' always open in a new tab, whatever the blocker says. Anything else goes through the popup
-    ' blocker.
-    If oElement.TagName = "A" Then
+    ' always open in a new tab, whatever the blocker says. Anything else, or no element yet,
+    ' goes through the popup blocker.
+    If oElement IsNot Nothing AndAlso oElement.TagName = "A" Then
       e.Cancel = True
       Dim frm As New frminvbrowser
       IbrowserManager.AddTab(frm, e.Url.ToString)
-    ElseIf oElement.TagName = "FONT" Then
+    ElseIf oElement IsNot Nothing AndAlso oElement.TagName = "FONT" Then
       e.Cancel = True
       Dim frm As New frminvbrowser
       IbrowserManager.AddTab(frm, e.Url.ToString)
-    ElseIf oElement.TagName = "IMG" Then
+    ElseIf oElement IsNot Nothing AndAlso oElement.TagName = "IMG" Then
       e.Cancel = True
       Dim frm As New frminvbrowser
       IbrowserManager.AddTab(frm, e.Url.ToString)
@@ -633,8 +635,8 @@ Public Class frminvbrowser
         ' An early exit still runs Finally, so both the dialog and the picture box are disposed.
         If myFile = String.Empty Then Exit Sub
         IbrowserManager.LoadWebImageToPictureBox(ImageHolder, oElement.GetAttribute("src"))
-        ' Image.Save(string) does not choose the format from the extension the user picked.
-        ImageHolder.Image.Save(myFile)
+        ' Saved in the format of the type the user picked: the filter's second entry is .gif.
+        ImageHolder.Image.Save(myFile, If(SaveFileDialog1.FilterIndex = 2, ImageFormat.Gif, ImageFormat.Jpeg))
       End If
     Catch ex As Exception
       MsgBox(ex.Message)

@@ -139,6 +139,9 @@ Public Class BrowsingTests
                                    If Not opened Then Assert.Equal("Done", Main.slbstatus.Text)
                                End Sub
                    Dim first = popper()
+                   ' A pop-up the page opens before the pointer has been over it.
+                   Raise.On(first.wb, "OnNewWindow", New CancelEventArgs)
+                   Assert.True(first.InfoBar.Visible)
                    opens(first, "SPAN", False)
                    Raise.On(first.InfoBar.Controls(0), "OnClick")
                    Assert.True(first.PopupCM.Visible)
@@ -152,6 +155,8 @@ Public Class BrowsingTests
                    second.AddSiteToUnblockedSites.PerformClick()
                    Assert.Contains("127.0.0.1", Program.Settings.UnblockedSites.Cast(Of String))
                    Assert.Equal("Pop-up", IbrowserManager.CurrentWB.DocumentTitle)
+                   ' A later entry that does not match leaves the site allowed.
+                   Program.Settings.UnblockedSites.Add("other.example")
                    opens(popper(), "SPAN", True)
 
                    Program.Settings.UnblockedSites.Clear()

@@ -69,6 +69,9 @@ Public Class DialogTests
     <Fact>
     Public Sub AdditionalSettingsSavesChangedChoicesOnClose()
         Ui.Run(Sub()
+                   ' Vista was saved before; the older system is picked now.
+                   Program.Settings.OSsettings = 1
+                   Program.Settings.VistaComp = True
                    Main.AdditionalSettingsTool.PerformClick()
                    Dim settings = Program.MyProject.Forms.Additionalsettings
                    Assert.Equal(Environment.UserName, settings.txtuser.Text)
@@ -94,6 +97,7 @@ Public Class DialogTests
                    settings.btnok.PerformClick()
                    Assert.True(settings.IsDisposed)
                    Assert.Equal(0, Program.Settings.OSsettings)
+                   Assert.False(Program.Settings.VistaComp)
                    Assert.Equal(Environment.UserName, Program.Settings.User)
                    Assert.Equal({False, False, False, True}, {Program.Settings.Popupblocker, Program.Settings.UseDL, Program.Settings.Music, Program.Settings.ZalsaTroHistory})
                    Assert.False(Main.mediaplayer.Visible)
@@ -199,6 +203,12 @@ Public Class DialogTests
                        toolbar.Item1.PerformClick()
                        painted(Main, toolbar.Item2)
                    Next
+                   ' Opened again, the dialog marks the stored choices: red toolbars, bluered theme.
+                   custom.Close()
+                   Main.CustomizationTool.PerformClick()
+                   custom = Program.MyProject.Forms.Customization
+                   Assert.Equal({False, True, True, True}, {custom.btnredtool.Enabled, custom.btnbluetool.Enabled, custom.btngreentool.Enabled, custom.btnsilver.Enabled})
+                   Assert.False(custom.btnbluered.Enabled)
                    ' The next start paints the colour chosen last.
                    custom.btngreentool.PerformClick()
                    Program.Settings.startpage = "about:blank"

@@ -124,10 +124,19 @@ Public Class DownloadTests
                    Ui.WaitFor(Function() Ui.Messages.Count = 1)
                    Array.ForEach(files, AddressOf IO.File.Delete)
                    Assert.Equal({"ZalsaTro has checked all your favorites!"}, Ui.Messages)
-                   Assert.Equal({Site.Url("missing.html") & " - Error 404", Site.Url("page.html") & " - OK"},
+                   Assert.Equal({Site.Url("missing.html") & " - The remote server returned an error: (404) Not Found.", Site.Url("page.html") & " - OK"},
                                 check.lbfavs.Items.Cast(Of String).OrderBy(Function(s) s))
                    Assert.Equal("Checking Favorites Complete!", check.CurrentOp.Text)
                    check.Close()
+
+                   ' A shortcut that can't be read: the failure is told, not a finished check.
+                   Dim broken = IO.Path.Combine(InvBrowser.FavoritesFolder, "broken.url")
+                   Diagnostics.Process.Start("ln", "-sf nowhere " & broken).WaitForExit()
+                   Main.CheckFavsTool.PerformClick()
+                   Ui.WaitFor(Function() Ui.Messages.Count = 2)
+                   IO.File.Delete(broken)
+                   Assert.Contains("broken.url", Ui.Messages(1))
+                   Program.MyProject.Forms.CheckFavs.Close()
                End Sub)
     End Sub
 
