@@ -430,7 +430,7 @@ Public Class DLMulti
         ' folder is browsed, as the box is read-only.
         If txtsaveto.Text = "" Then
             MsgBox("Make sure you pick a place to save the file.")
-        ElseIf lbdownloads.SelectedItem = "" Then
+        ElseIf tblink1.Text & tblink2.Text & tblink3.Text & tblink4.Text & tblink5.Text = "" Then
             MsgBox("Make sure you select a url from the box above.")
         Else
 
@@ -482,10 +482,10 @@ Public Class DLMulti
                         downloadaddress1 = New System.Uri(tblink1.Text)
                         progbar1.Value = 0
 
-                        ' The file name is the text after the last "/", appended directly to the
-                        ' folder. This relies on the folder text ending in "\", e.g. "D:\Files\" +
-                        ' "a.zip" gives "D:\Files\a.zip".
-                        Client1.DownloadFileAsync(downloadaddress1, txtsaveto.Text + tblink1.Text.Substring(tblink1.Text.LastIndexOf("/") + 1))
+                        ' The file name is the link's last path segment, without its query,
+                        ' appended directly to the folder. This relies on the folder text ending in
+                        ' "\", e.g. "D:\Files\" + "a.zip" gives "D:\Files\a.zip".
+                        Client1.DownloadFileAsync(downloadaddress1, txtsaveto.Text + DownloadManager.LocalFileName(tblink1.Text))
                         ' The DL settings record the links in flight. They are reset on close and
                         ' when all downloads finish.
                         My.Settings.DL1 = tblink1.Text
@@ -495,7 +495,7 @@ Public Class DLMulti
                         downloadaddress2 = New System.Uri(tblink2.Text)
                         progbar2.Value = 0
 
-                        Client2.DownloadFileAsync(downloadaddress2, txtsaveto.Text + tblink2.Text.Substring(tblink2.Text.LastIndexOf("/") + 1))
+                        Client2.DownloadFileAsync(downloadaddress2, txtsaveto.Text + DownloadManager.LocalFileName(tblink2.Text))
                         My.Settings.DL2 = tblink2.Text
                         isBusy2 = True
                     End If
@@ -503,7 +503,7 @@ Public Class DLMulti
                         downloadaddress3 = New System.Uri(tblink3.Text)
                         progbar3.Value = 0
 
-                        Client3.DownloadFileAsync(downloadaddress3, txtsaveto.Text + tblink3.Text.Substring(tblink3.Text.LastIndexOf("/") + 1))
+                        Client3.DownloadFileAsync(downloadaddress3, txtsaveto.Text + DownloadManager.LocalFileName(tblink3.Text))
                         My.Settings.DL3 = tblink3.Text
                         isBusy3 = True
                     End If
@@ -511,7 +511,7 @@ Public Class DLMulti
                         downloadaddress4 = New System.Uri(tblink4.Text)
                         progbar4.Value = 0
 
-                        Client4.DownloadFileAsync(downloadaddress4, txtsaveto.Text + tblink4.Text.Substring(tblink4.Text.LastIndexOf("/") + 1))
+                        Client4.DownloadFileAsync(downloadaddress4, txtsaveto.Text + DownloadManager.LocalFileName(tblink4.Text))
                         My.Settings.DL4 = tblink4.Text
                         isBusy4 = True
                     End If
@@ -519,7 +519,7 @@ Public Class DLMulti
                         downloadaddress5 = New System.Uri(tblink5.Text)
                         progbar5.Value = 0
 
-                        Client5.DownloadFileAsync(downloadaddress5, txtsaveto.Text + tblink5.Text.Substring(tblink5.Text.LastIndexOf("/") + 1))
+                        Client5.DownloadFileAsync(downloadaddress5, txtsaveto.Text + DownloadManager.LocalFileName(tblink5.Text))
                         My.Settings.DL5 = tblink5.Text
                         isBusy5 = True
                     End If

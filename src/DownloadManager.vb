@@ -3,6 +3,8 @@ Imports System.Net
 
 Public Class DownloadManager
     Dim isBusy As Boolean
+    ''' <summary>The file the running download is written to.</summary>
+    Dim dlfile As String
     ''' <summary>
     ''' Picks the largest unit that keeps the value at least 1, e.g. 1536 gives "1.50 KB". Negative
     ''' input, such as an unknown total size of -1, gives an empty string.
@@ -62,9 +64,8 @@ Public Class DownloadManager
                 MessageBox.Show("The download was canceled!")
                 My.Settings.DLURL = ""
                 My.Settings.Save()
-                ' Rebuilds the same path used at start, so it needs the list selection to still be
-                ' the item being downloaded.
-                File.Delete(txtsaveto.Text & LocalFileName(lbdownloads.SelectedItem.ToString))
+                ' The partial file is the one the download started, whatever is selected now.
+                File.Delete(dlfile)
             Else
                 MessageBox.Show("There was an error trying to download the file, or another type of error occurred.")
                 My.Settings.DLURL = ""
@@ -76,7 +77,7 @@ Public Class DownloadManager
         ' ProgressPercentage stays within 0 to 100, the bar's default range.
         progbar.Value = e.ProgressPercentage
         txtbytes.Text = FormatBytes(e.BytesReceived) & " Of " & FormatBytes(e.TotalBytesToReceive) & " Downloaded"
-        Me.Text = e.ProgressPercentage & "% " & lbdownloads.SelectedItem.Substring(lbdownloads.SelectedItem.LastIndexOf("/") + 1) & " Downloaded"
+        Me.Text = e.ProgressPercentage & "% " & My.Settings.DLURL.Substring(My.Settings.DLURL.LastIndexOf("/") + 1) & " Downloaded"
     End Sub
     Private Sub DownloadHistory_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If My.Settings.DLHistory Is Nothing Then My.Settings.DLHistory = New System.Collections.Specialized.StringCollection
@@ -107,10 +108,11 @@ Public Class DownloadManager
                 My.Settings.DLHistory.Add(item)
             Next
             My.Settings.DLURL = ""
-            ' History is only saved and the program only ended when a user name is set.
+            ' History is only saved and the program only ended when a user name is set, and it
+            ' is not ended while the multi-download window is open.
             If Not My.Settings.User = "" Then
                 My.Settings.Save()
-                End
+                If Not DLMulti.Visible Then End
             End If
         Else
             ' With the browser still open, the history is changed here but not saved.
@@ -150,14 +152,15 @@ Public Class DownloadManager
             Me.Client.CancelAsync()
             isBusy = False
             btndownload.Text = "Download"
-            IbrowserManager.CurrentWB.Navigate(lbdownloads.SelectedItem)
+            IbrowserManager.CurrentWB.Navigate(My.Settings.DLURL)
         Else
             Try
                 ' A malformed URL throws here, and LocalFileName can throw too. Both are caught
                 ' before isBusy is set.
                 Dim u As New Uri(lbdownloads.SelectedItem)
                 progbar.Value = 0
-                Client.DownloadFileAsync(u, txtsaveto.Text & LocalFileName(lbdownloads.SelectedItem.ToString))
+                dlfile = txtsaveto.Text & LocalFileName(lbdownloads.SelectedItem.ToString)
+                Client.DownloadFileAsync(u, dlfile)
                 btndownload.Text = "Cancel"
                 My.Settings.DLURL = lbdownloads.SelectedItem.ToString
                 isBusy = True
@@ -166,9 +169,9 @@ Public Class DownloadManager
             End Try
         End If
     End Sub
-    Private Function LocalFileName(ByVal url As String) As String
-        Dim name As String = Path.GetFileName(url.Substring(url.LastIndexOf("/") + 1))
-        If name = "." OrElse name = ".." Then Throw New ArgumentException("Invalid file name.")
+    Friend Shared Function LocalFileName(ByVal url As String) As String
+        Dim name As String = Path.GetFileName(New Uri(url).AbsolutePath)
+        If name = "" OrElse name = "." OrElse name = ".." Then Throw New ArgumentException("Invalid file name.")
         Return name
     End Function
     Private Sub btnbrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnbrowse.Click

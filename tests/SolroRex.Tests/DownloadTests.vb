@@ -26,10 +26,16 @@ Public Class DownloadTests
                    dm.lbdownloads.SelectedIndex = 1
                    dm.btndownload.PerformClick()
                    Ui.WaitFor(Function() progress IsNot Nothing)
+                   ' Another entry chosen while it runs: the title and the cancel keep to the running one.
+                   dm.lbdownloads.SelectedIndex = 0
+                   progress = Nothing
+                   Ui.WaitFor(Function() progress IsNot Nothing)
+                   Assert.EndsWith("% slow.zip Downloaded", dm.Text)
                    dm.btndownload.PerformClick()
                    Ui.WaitFor(Function() Ui.Messages.Count = 2)
                    Assert.Equal({"Download Complete, would you like to open it now?", "The download was canceled!"}, Ui.Messages)
                    Assert.False(IO.File.Exists(folder & "slow.zip"))
+                   Assert.True(IO.File.Exists(folder & "a.zip"))
 
                    dm.lbdownloads.ClearSelected()
                    dm.lbdownloads.SelectedIndex = 0
@@ -76,15 +82,17 @@ Public Class DownloadTests
         Ui.Run(Sub()
                    Dim folder = Given.Folder()
                    Program.Settings.DefaultLocation = folder
-                   Dim multi = OpenMulti("b.zip", "c.zip")
+                   Dim multi = OpenMulti("b.zip?v=1", "c.zip")
                    Assert.True(multi.Visible)
-                   Assert.Equal({Site.Url("b.zip"), Site.Url("c.zip")}, multi.lbdownloads.Items.Cast(Of String))
+                   Assert.Equal({Site.Url("b.zip?v=1"), Site.Url("c.zip")}, multi.lbdownloads.Items.Cast(Of String))
                    multi.lbdownloads.SelectedIndex = 1
                    Raise.On(multi.lbdownloads, "OnDoubleClick")
                    multi.lbdownloads.SelectedIndex = 0
                    Raise.On(multi.lbdownloads, "OnDoubleClick")
-                   Assert.Equal({Site.Url("c.zip"), Site.Url("b.zip"), ""}, {multi.tblink1.Text, multi.tblink2.Text, multi.tblink3.Text})
+                   Assert.Equal({Site.Url("c.zip"), Site.Url("b.zip?v=1"), ""}, {multi.tblink1.Text, multi.tblink2.Text, multi.tblink3.Text})
 
+                   ' The filled boxes start, whatever the list's selection.
+                   multi.lbdownloads.ClearSelected()
                    Ui.Answer = DialogResult.No
                    multi.btndownloads.PerformClick()
                    Ui.WaitFor(Function() Ui.Messages.Count = 1)
@@ -101,7 +109,12 @@ Public Class DownloadTests
     <Fact>
     Public Sub DLMultiWarnsWithoutSelectionOrFolder()
         Ui.Run(Sub()
+                   ' Opened with the browser window hidden and a user name set: the manager
+                   ' closing behind it does not end the program.
+                   Program.Settings.User = "Someone"
+                   Main.Hide()
                    Dim multi = OpenMulti("b.zip")
+                   Main.Show()
                    Raise.On(multi.lbdownloads, "OnDoubleClick")
                    multi.btndownloads.PerformClick()
                    multi.txtsaveto.Text = Given.Folder()
