@@ -30,11 +30,10 @@ Public Class GINMediaplayer
         tn.Tag = song
         ' A failure adding one song is ignored so the folder scan carries on.
         Try
-            ' Only lowercase ".mp3" and ".wma" endings match, because EndsWith compares
-            ' case-sensitively here.
-            If song.EndsWith(".mp3") Then
+            ' ".mp3" and ".wma" endings match in any case.
+            If song.ToLower.EndsWith(".mp3") Then
                 If tvsongs.Nodes.Contains(tn) = False Then tvsongs.Nodes.Add(tn)
-            ElseIf song.EndsWith(".wma") Then
+            ElseIf song.ToLower.EndsWith(".wma") Then
                 If tvsongs.Nodes.Contains(tn) = False Then tvsongs.Nodes.Add(tn)
             End If
         Catch ex As Exception
@@ -63,10 +62,12 @@ Public Class GINMediaplayer
         For Each sng As TreeNode In tvsongs.Nodes
             pl.appendItem(ibrowser.mediaplayer.newMedia(sng.Tag.ToString))
         Next
+        ' The songs become the player's list unless it already has media loaded.
+        If ibrowser.mediaplayer.currentMedia Is Nothing Then ibrowser.mediaplayer.currentPlaylist = pl
 
         ' Shows file name and duration, e.g. "C:\Music\a.mp3" becomes "a.mp3 - " followed by its
-        ' durationString.
-        txtsong.Text = ibrowser.mediaplayer.currentMedia.sourceURL.Substring(ibrowser.mediaplayer.currentMedia.sourceURL.LastIndexOf("\") + 1) & " - " & ibrowser.mediaplayer.currentMedia.durationString
+        ' durationString; with no media loaded it stays empty.
+        If ibrowser.mediaplayer.currentMedia IsNot Nothing Then txtsong.Text = ibrowser.mediaplayer.currentMedia.sourceURL.Substring(ibrowser.mediaplayer.currentMedia.sourceURL.LastIndexOf("\") + 1) & " - " & ibrowser.mediaplayer.currentMedia.durationString
 
     End Sub
 
@@ -95,12 +96,12 @@ Public Class GINMediaplayer
 
     Private Sub btnprevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnprevious.Click
         ibrowser.mediaplayer.Ctlcontrols.previous()
-        txtsong.Text = ibrowser.mediaplayer.currentMedia.sourceURL.Substring(ibrowser.mediaplayer.currentMedia.sourceURL.LastIndexOf("\") + 1) & " - " & ibrowser.mediaplayer.currentMedia.durationString
+        If ibrowser.mediaplayer.currentMedia IsNot Nothing Then txtsong.Text = ibrowser.mediaplayer.currentMedia.sourceURL.Substring(ibrowser.mediaplayer.currentMedia.sourceURL.LastIndexOf("\") + 1) & " - " & ibrowser.mediaplayer.currentMedia.durationString
     End Sub
 
     Private Sub btnnext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnnext.Click
         ibrowser.mediaplayer.Ctlcontrols.next()
-        txtsong.Text = ibrowser.mediaplayer.currentMedia.sourceURL.Substring(ibrowser.mediaplayer.currentMedia.sourceURL.LastIndexOf("\") + 1) & " - " & ibrowser.mediaplayer.currentMedia.durationString
+        If ibrowser.mediaplayer.currentMedia IsNot Nothing Then txtsong.Text = ibrowser.mediaplayer.currentMedia.sourceURL.Substring(ibrowser.mediaplayer.currentMedia.sourceURL.LastIndexOf("\") + 1) & " - " & ibrowser.mediaplayer.currentMedia.durationString
     End Sub
 
     Private Sub btnresume_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnresume.Click

@@ -18,6 +18,7 @@ Public Class MusicLibrary
             New Rectangle(0, 0, bitmap.Width, bitmap.Height))
         Toolbar.BackgroundImage = bitmap
         brush.Dispose()
+        grfx.Dispose()
     End Sub
 
     Private Sub GradientToolbar2(ByVal Toolbar As ToolStrip)
@@ -33,6 +34,7 @@ Public Class MusicLibrary
             New Rectangle(0, 0, bitmap.Width, bitmap.Height))
         Toolbar.BackgroundImage = bitmap
         brush.Dispose()
+        grfx.Dispose()
     End Sub
 
     Private Sub GradientToolbar3(ByVal Toolbar As ToolStrip)
@@ -42,6 +44,7 @@ Public Class MusicLibrary
         grfx.FillRectangle(brush, New Rectangle(0, 0, bitmap.Width, bitmap.Height))
         Toolbar.BackgroundImage = bitmap
         brush.Dispose()
+        grfx.Dispose()
     End Sub
 
     ''' <summary>
@@ -78,15 +81,15 @@ Public Class MusicLibrary
         ' keeps the full path, which playback and the saved playlist use.
         songnode.Text = song.Substring(song.LastIndexOf("\") + 1)
         songnode.Tag = song
+        ' The path is also the node's key, so a song already listed is not listed again.
+        songnode.Name = song
         Try
-            ' EndsWith here is case-sensitive, so names ending in ".MP3" or ".WMA" are not listed.
-            ' Other extensions are silently skipped.
-            If song.EndsWith(".mp3") Then
-                ' Contains compares node instances, and this node is always new. Scanning the same
-                ' folder again appends its songs a second time.
-                If Not tvsongs.Nodes.Contains(songnode) Then tvsongs.Nodes.Add(songnode)
-            ElseIf song.EndsWith(".wma") Then
-                If Not tvsongs.Nodes.Contains(songnode) Then tvsongs.Nodes.Add(songnode)
+            ' Names ending in ".mp3" or ".wma", in any case, are listed. Other extensions are
+            ' silently skipped.
+            If song.ToLower.EndsWith(".mp3") Then
+                If Not tvsongs.Nodes.ContainsKey(song) Then tvsongs.Nodes.Add(songnode)
+            ElseIf song.ToLower.EndsWith(".wma") Then
+                If Not tvsongs.Nodes.ContainsKey(song) Then tvsongs.Nodes.Add(songnode)
             End If
         Catch ex As Exception
 
@@ -211,14 +214,13 @@ Public Class MusicLibrary
                 txtlocation.Text = FolderBrowserDialog.SelectedPath
             End If
             GetFiles(txtlocation.Text)
+            ' Start and shuffle follow the playlist, not the library.
             If tvsongs.Nodes.Count = 0 Then
                 tvsongs.Enabled = False
-                StartPlaylistTool.Enabled = False
-                ShufflePlaylistTool.Enabled = False
+                AddAllSongsToPlaylistTool.Enabled = False
             Else
                 tvsongs.Enabled = True
-                StartPlaylistTool.Enabled = True
-                ShufflePlaylistTool.Enabled = True
+                AddAllSongsToPlaylistTool.Enabled = True
             End If
         End If
     End Sub
@@ -351,12 +353,12 @@ Public Class MusicLibrary
     End Sub
 
     Private Sub tvplaylist_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles tvplaylist.DragDrop
-        ' The new entry copies the library's selected node, not the dragged data. The data format
-        ' only decides whether the drop is accepted.
+        ' The new entry copies the dragged node.
         If e.Data.GetDataPresent("System.Windows.Forms.TreeNode", False) Then
+            Dim dragged As TreeNode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
             Dim newNode As New TreeNode()
-            newNode.Text = tvsongs.SelectedNode.Text
-            newNode.Tag = tvsongs.SelectedNode.Tag
+            newNode.Text = dragged.Text
+            newNode.Tag = dragged.Tag
             tvplaylist.Nodes.Add(newNode.Clone())
         End If
     End Sub

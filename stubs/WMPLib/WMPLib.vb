@@ -117,17 +117,18 @@ Namespace AxWMPLib
             End Set
         End Property
 
-        ''' <summary>The playing song; an empty one (no path) while the playlist is empty.</summary>
+        ''' <summary>The playing song; Nothing while the playlist is empty, as no media is loaded.</summary>
         Public ReadOnly Property currentMedia As WMPLib.IWMPMedia
             Get
                 If _index < _playlist.count Then Return _playlist.Items(_index)
-                Return New WMPLib.IWMPMedia("")
+                Return Nothing
             End Get
         End Property
 
         ''' <summary>Setting a song's path makes it a playlist of its own and plays it.</summary>
         Public Property URL As String
             Get
+                If currentMedia Is Nothing Then Return ""
                 Return currentMedia.sourceURL
             End Get
             Set(value As String)
@@ -148,7 +149,7 @@ Namespace AxWMPLib
 
         Friend Sub SetState(state As WMPLib.WMPPlayState)
             _playState = state
-            Text = IO.Path.GetFileName(currentMedia.sourceURL) & " - " & state.ToString().Substring(5)
+            Text = IO.Path.GetFileName(URL) & " - " & state.ToString().Substring(5)
             Invalidate()
         End Sub
 

@@ -30,8 +30,8 @@ Public Class MusicTests
 
                    library.tvsongs.SelectedNode = library.tvsongs.Nodes(0)
                    Raise.On(library.tvsongs, "OnDoubleClick")
-                   library.tvsongs.SelectedNode = library.tvsongs.Nodes(1)
-                   Dim drag As New DataObject(library.tvsongs.SelectedNode)
+                   ' The song dragged, not the one selected.
+                   Dim drag As New DataObject(library.tvsongs.Nodes(1))
                    Raise.On(library.tvplaylist, "OnDragEnter", New DragEventArgs(drag, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
                    Raise.On(library.tvplaylist, "OnDragDrop", New DragEventArgs(drag, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
                    Assert.Equal(Tags(library.tvsongs.Nodes).Take(2), Tags(library.tvplaylist.Nodes))
@@ -68,11 +68,15 @@ Public Class MusicTests
                    Dim folder = Songs()
                    Program.Settings.MusicLocation = folder
                    Dim player = Main.mediaplayer
+                   ' Opened while the player has no media loaded: the folder's songs become its list.
+                   player.currentPlaylist = player.newPlaylist("", "")
                    Main.MiniPlayerTool.PerformClick()
                    Dim mini = Program.MyProject.Forms.GINMediaplayer
                    Assert.True(mini.Visible)
                    Assert.False(Main.Visible)
                    Assert.Equal({folder & "a.mp3", folder & "b.mp3", folder & "sub/c.wma"}, Tags(mini.tvsongs.Nodes).OrderBy(Function(s) s))
+                   Assert.Equal(3, player.currentPlaylist.count)
+                   Assert.Equal(Tags(mini.tvsongs.Nodes)(0) & " - " & player.currentMedia.durationString, mini.txtsong.Text)
 
                    mini.tvsongs.SelectedNode = mini.tvsongs.Nodes.Cast(Of TreeNode).First(Function(node) node.Tag.ToString.EndsWith("b.mp3"))
                    Raise.On(mini.tvsongs, "OnDoubleClick")
@@ -124,9 +128,19 @@ Public Class MusicTests
     <Fact>
     Public Sub MiniPlayerWarnsWithNoSongSelected()
         Ui.Run(Sub()
-                   Program.Settings.MusicLocation = Songs()
+                   ' Next and Previous with no song anywhere to load.
+                   Main.mediaplayer.currentPlaylist = Main.mediaplayer.newPlaylist("", "")
+                   Program.Settings.MusicLocation = Given.Folder()
                    Main.MiniPlayerTool.PerformClick()
                    Dim mini = Program.MyProject.Forms.GINMediaplayer
+                   mini.btnnext.PerformClick()
+                   mini.btnprevious.PerformClick()
+                   Assert.Equal("", mini.txtsong.Text)
+                   mini.Close()
+
+                   Program.Settings.MusicLocation = Songs()
+                   Main.MiniPlayerTool.PerformClick()
+                   mini = Program.MyProject.Forms.GINMediaplayer
                    Dim playing = Main.mediaplayer.currentMedia.sourceURL
                    mini.tvsongs.SelectedNode = Nothing
                    Raise.On(mini.tvsongs, "OnDoubleClick")

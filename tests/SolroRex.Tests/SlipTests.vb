@@ -44,7 +44,8 @@ Public Class SlipTests
     Public Sub MusicLibraryKeepsItsPlaylistOnlyAtAStoredPath()
         Ui.Run(Sub()
                    Dim folder = Given.Folder
-                   IO.File.WriteAllText(IO.Path.Combine(folder, "song.mp3"), "")
+                   ' An upper-case ending is listed as well.
+                   IO.File.WriteAllText(IO.Path.Combine(folder, "song.MP3"), "")
                    Program.Settings.MusicLocation = folder
                    Dim fill = Sub()
                                   Main.MusicLibraryTool.PerformClick()
