@@ -29,7 +29,7 @@ Public Class DownloadManager
     ''' isBusy is cleared first so the button starts a new download rather than cancelling, whatever
     ''' branch follows.
     ''' </summary>
-    Private Sub webClient_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles Client.DownloadFileCompleted
+    Private Sub Client_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles Client.DownloadFileCompleted
         isBusy = False
         btndownload.Text = "Download"
         Me.Text = "Download Manager"
@@ -73,13 +73,13 @@ Public Class DownloadManager
             End If
         End If
     End Sub
-    Private Sub webClient_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles Client.DownloadProgressChanged
+    Private Sub Client_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles Client.DownloadProgressChanged
         ' ProgressPercentage stays within 0 to 100, the bar's default range.
         progbar.Value = e.ProgressPercentage
         txtbytes.Text = FormatBytes(e.BytesReceived) & " Of " & FormatBytes(e.TotalBytesToReceive) & " Downloaded"
         Me.Text = e.ProgressPercentage & "% " & My.Settings.DLURL.Substring(My.Settings.DLURL.LastIndexOf("/") + 1) & " Downloaded"
     End Sub
-    Private Sub DownloadHistory_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DownloadManager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If My.Settings.DLHistory Is Nothing Then My.Settings.DLHistory = New System.Collections.Specialized.StringCollection
         For Each readfromhistory As String In My.Settings.DLHistory
             ' add each item from the string collection to the listbox if the listbox collection

@@ -3,7 +3,7 @@ Public Class FormsInfo
         Me.Close()
     End Sub
 
-    Private Sub WebsiteForms_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormsInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The first colour setting that is set wins.
         If My.Settings.ZalsaTroRed Then
             Me.Icon = My.Resources.ZalsaTroicon2
@@ -23,25 +23,25 @@ Public Class FormsInfo
         Next
     End Sub
 
-    Private Sub WebsiteForms_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub FormsInfo_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' The saved list is rebuilt from the list box each time, so removed entries drop out and
         ' the box order becomes the saved order.
         My.Settings.UserInfo.Clear()
-        For Each pfix As String In Me.lbuserinfo.Items
-            My.Settings.UserInfo.Add(pfix)
+        For Each info As String In Me.lbuserinfo.Items
+            My.Settings.UserInfo.Add(info)
         Next
         ' Either branch leaves the drop-down holding exactly the saved entries.
         If Ibrowser.cbitems.Items.Count <= 0 Then
-            For Each wfi As String In My.Settings.UserInfo
+            For Each info As String In My.Settings.UserInfo
                 Ibrowser.cbitems.BeginUpdate()
-                Ibrowser.cbitems.Items.Add(wfi)
+                Ibrowser.cbitems.Items.Add(info)
                 Ibrowser.cbitems.EndUpdate()
             Next
         Else
             Ibrowser.cbitems.Items.Clear()
-            For Each wfi As String In My.Settings.UserInfo
+            For Each info As String In My.Settings.UserInfo
                 Ibrowser.cbitems.BeginUpdate()
-                Ibrowser.cbitems.Items.Add(wfi)
+                Ibrowser.cbitems.Items.Add(info)
                 Ibrowser.cbitems.EndUpdate()
             Next
         End If

@@ -44,7 +44,7 @@ Public Class GINMediaplayer
     End Sub
 
 
-    Private Sub Mediaplayer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub GINMediaplayer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If My.Settings.ZalsaTroRed = True Then
             Me.Icon = My.Resources.ZalsaTroicon2
         ElseIf My.Settings.ZalsaTroBlue = True Then
@@ -71,7 +71,7 @@ Public Class GINMediaplayer
 
     End Sub
 
-    Private Sub Mediaplayer_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub GINMediaplayer_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Closing this window brings the browser window back.
         ibrowser.Show()
     End Sub
@@ -82,7 +82,7 @@ Public Class GINMediaplayer
         End
     End Sub
 
-    Private Sub mplaylist_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvsongs.DoubleClick
+    Private Sub tvsongs_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvsongs.DoubleClick
         If tvsongs.SelectedNode Is Nothing OrElse tvsongs.SelectedNode.Text = "" Then MsgBox("Make sure you selected a song.") : Exit Sub
         ibrowser.mediaplayer.URL = tvsongs.SelectedNode.Tag.ToString
         ibrowser.mediaplayer.Ctlcontrols.play()

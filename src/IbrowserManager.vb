@@ -57,15 +57,14 @@ Public Class IbrowserManager
             End If
 
             Dim byteArray As Byte()
-            Using WebImage As New WebClient
-                byteArray = WebImage.DownloadData(ImageSite)
+            Using Client As New WebClient
+                byteArray = Client.DownloadData(ImageSite)
             End Using
             ' The stream is left open because Image.FromStream needs it for the lifetime of the
             ' returned image.
             Dim MemoryIO As New MemoryStream(byteArray)
 
-            Dim Ret As Image = Image.FromStream(MemoryIO)
-            Return Ret
+            Return Image.FromStream(MemoryIO)
 
         Catch ex As Exception
             ' Every failure, including a bad address or non-image data, yields Nothing, so callers
@@ -82,8 +81,8 @@ Public Class IbrowserManager
             End If
 
             Dim byteArray As Byte()
-            Using WebImage As New WebClient
-                byteArray = WebImage.DownloadData(ImageSite)
+            Using Client As New WebClient
+                byteArray = Client.DownloadData(ImageSite)
             End Using
             Dim MemoryIO As New MemoryStream(byteArray)
 
@@ -107,13 +106,13 @@ Public Class IbrowserManager
             End If
 
             Dim byteArray As Byte()
-            Using WebImage As New WebClient
-                byteArray = WebImage.DownloadData(ImageSite)
+            Using Client As New WebClient
+                byteArray = Client.DownloadData(ImageSite)
             End Using
             Dim MemoryIO As New MemoryStream(byteArray)
 
-            Dim BMP As New Icon(MemoryIO)
-            If IsNothing(BMP) Then
+            Dim favicon As New Icon(MemoryIO)
+            If IsNothing(favicon) Then
                 If My.Settings.ZalsaTroRed = True Then
                     Return My.Resources.ZalsaTroicon2
                 ElseIf My.Settings.ZalsaTroBlue = True Then
@@ -124,7 +123,7 @@ Public Class IbrowserManager
                     Return My.Resources.ZalsaTroicon
                 End If
                 Else
-                Return BMP
+                Return favicon
             End If
 
         Catch ex As Exception

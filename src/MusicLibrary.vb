@@ -154,18 +154,18 @@ Public Class MusicLibrary
             If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + "\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml") Then
                 Dim Playlist_Xml As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + "\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml"
                 tvplaylist.Nodes.Clear()
-                Dim temp7 As New TreeViewSerializer
-                temp7.DeserializeTreeView(tvplaylist, Playlist_Xml)
+                Dim serializer As New TreeViewSerializer
+                serializer.DeserializeTreeView(tvplaylist, Playlist_Xml)
             ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + " (x86)\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml") Then
-                Dim Playlist_Xml2 As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + " (x86)\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml"
+                Dim Playlist_Xml As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + " (x86)\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml"
                 tvplaylist.Nodes.Clear()
-                Dim temp8 As New TreeViewSerializer
-                temp8.DeserializeTreeView(tvplaylist, Playlist_Xml2)
+                Dim serializer As New TreeViewSerializer
+                serializer.DeserializeTreeView(tvplaylist, Playlist_Xml)
             ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\ZalsaTroPlaylist.xml") Then
-                Dim Playlist_Xml3 As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\ZalsaTroPlaylist.xml"
+                Dim Playlist_Xml As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\ZalsaTroPlaylist.xml"
                 tvplaylist.Nodes.Clear()
-                Dim temp9 As New TreeViewSerializer
-                temp9.DeserializeTreeView(tvplaylist, Playlist_Xml3)
+                Dim serializer As New TreeViewSerializer
+                serializer.DeserializeTreeView(tvplaylist, Playlist_Xml)
             Else
                 If My.Settings.ZalsaTroPlaylist = "" Then
                     MessageBox.Show("Select the ZalsaTroPlaylist.xml file from the folder you installed SolroRex.")
@@ -174,8 +174,8 @@ Public Class MusicLibrary
                     OFD.ShowDialog()
                 Else
                     tvplaylist.Nodes.Clear()
-                    Dim temp As New TreeViewSerializer
-                    temp.DeserializeTreeView(tvplaylist, My.Settings.ZalsaTroPlaylist)
+                    Dim serializer As New TreeViewSerializer
+                    serializer.DeserializeTreeView(tvplaylist, My.Settings.ZalsaTroPlaylist)
                 End If
             End If
         End If
@@ -225,7 +225,7 @@ Public Class MusicLibrary
         End If
     End Sub
 
-    Private Sub lbsongs_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvsongs.DoubleClick
+    Private Sub tvsongs_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tvsongs.DoubleClick
         If tvsongs.SelectedNode.Text = "" Then
             MsgBox("Make sure you selected a song.")
         Else
@@ -314,24 +314,24 @@ Public Class MusicLibrary
         ' The playlist is written only to a file that already exists in one of the three places.
         ' Otherwise it goes to the path in the setting, if one is stored.
         If System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + "\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml") Then
-            Dim xmlpath3 As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + "\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml"
-            My.Settings.ZalsaTroPlaylist = xmlpath3
-            Dim temp4 As New TreeViewSerializer
-            temp4.SerializeTreeView(tvplaylist, xmlpath3)
+            Dim xmlpath As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + "\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml"
+            My.Settings.ZalsaTroPlaylist = xmlpath
+            Dim serializer As New TreeViewSerializer
+            serializer.SerializeTreeView(tvplaylist, xmlpath)
         ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + " (x86)\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml") Then
-            Dim xmlpath4 As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + " (x86)\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml"
-            My.Settings.ZalsaTroPlaylist = xmlpath4
-            Dim temp5 As New TreeViewSerializer
-            temp5.SerializeTreeView(tvplaylist, xmlpath4)
+            Dim xmlpath As String = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) + " (x86)\Dortatec's Programs\SolroRex\ZalsaTroPlaylist.xml"
+            My.Settings.ZalsaTroPlaylist = xmlpath
+            Dim serializer As New TreeViewSerializer
+            serializer.SerializeTreeView(tvplaylist, xmlpath)
         ElseIf System.IO.File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\ZalsaTroPlaylist.xml") Then
-            Dim xmlpath5 As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\ZalsaTroPlaylist.xml"
-            My.Settings.ZalsaTroPlaylist = xmlpath5
-            Dim temp6 As New TreeViewSerializer
-            temp6.SerializeTreeView(tvplaylist, xmlpath5)
+            Dim xmlpath As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\ZalsaTroPlaylist.xml"
+            My.Settings.ZalsaTroPlaylist = xmlpath
+            Dim serializer As New TreeViewSerializer
+            serializer.SerializeTreeView(tvplaylist, xmlpath)
         Else
             If My.Settings.ZalsaTroPlaylist <> "" Then
-                Dim temp As New TreeViewSerializer
-                temp.SerializeTreeView(tvplaylist, My.Settings.ZalsaTroPlaylist)
+                Dim serializer As New TreeViewSerializer
+                serializer.SerializeTreeView(tvplaylist, My.Settings.ZalsaTroPlaylist)
             End If
         End If
         My.Settings.MusicLocation = txtlocation.Text

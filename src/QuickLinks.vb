@@ -15,10 +15,10 @@ Public Class QuickLinks
         End If
 
 
-        Dim MYSTRING As String
+        Dim link As String
         ' The list is sorted, so entries show alphabetically rather than in saved order.
-        For Each MYSTRING In My.Settings.QuickLinks
-            lbcurrentlinks.Items.Add(MYSTRING)
+        For Each link In My.Settings.QuickLinks
+            lbcurrentlinks.Items.Add(link)
         Next
 
     End Sub

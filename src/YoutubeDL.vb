@@ -32,7 +32,7 @@ Public Class YoutubeDL
     ''' <summary>
     ''' Copies the box text back into the settings whenever the form closes.
     ''' </summary>
-    Private Sub Main_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub YoutubeDL_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
 
         My.Settings.YoutubeURLS = ""
         My.Settings.YoutubeURLS = rtburls.Text

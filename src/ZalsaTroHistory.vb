@@ -25,7 +25,7 @@ Public Class ZalsaTroHistory
 
     End Sub
 
-    Private Sub InternetOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub ZalsaTroHistory_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         'Change Color Theme
         If My.Settings.ZalsaTroRed = True Then

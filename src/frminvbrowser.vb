@@ -55,8 +55,6 @@ Public Class frminvbrowser
     End If
   End Sub
   Private Sub wb_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles wb.PreviewKeyDown
-    Dim favstartpoint As New Point(809, 3)
-    Dim favstartpointY As New Point(809, 86)
     Dim Newfrm As frminvbrowser
     Dim Newtb As WinUI.Controls.TabPage
     If e.Control And e.KeyCode = Keys.T Then
@@ -71,13 +69,13 @@ Public Class frminvbrowser
       End If
     End If
 
-    Dim rap As Boolean = False
+    Dim controlDown As Boolean = False
     If e.Control = True Then
-      rap = True
+      controlDown = True
     End If
-    If rap = True Then
+    If controlDown = True Then
       If e.KeyCode = Keys.Y Then
-        rap = False
+        controlDown = False
         YoutubeDL.Show()
       End If
     End If
@@ -104,11 +102,10 @@ Public Class frminvbrowser
   End Sub
   Private Sub oDoc_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.HtmlElementEventArgs) Handles oDoc.MouseMove
     On Error Resume Next
-    Dim myTooltipLocation As New Point(e.MousePosition.X, e.MousePosition.Y)
     ' The label shows the element from the previous move, because oElement is updated after it. On
     ' the first move oElement is Nothing, and the resulting error is skipped.
     If My.Settings.ShowTags Then : MainForm.lblElement.Text = "<" & oElement.TagName & ">" : Else : MainForm.lblElement.Text = String.Empty : End If
-    oElement = oDoc.GetElementFromPoint(myTooltipLocation)
+    oElement = oDoc.GetElementFromPoint(e.MousePosition)
   End Sub
   Private Function FixURL(ByVal sURL As String) As String
     sURL = sURL.Trim
@@ -353,15 +350,15 @@ Public Class frminvbrowser
     ' DocumentCompleted fires once for each frame. Only the event whose URL equals the top-level
     ' URL adds a history entry.
     If e.Url = wb.Url Then
-      Dim myBool As Boolean = True
+      Dim isNew As Boolean = True
       For Each i As Object In hist
-        Dim theCurrent = TryCast(i, Object())
+        Dim entry = TryCast(i, Object())
         ' URLs are compared case-insensitively, so a page already in the queue is not added again.
-        If wb.Url.ToString.ToLower = theCurrent(1).ToString.ToLower Then
-          myBool = False
+        If wb.Url.ToString.ToLower = entry(1).ToString.ToLower Then
+          isNew = False
         End If
       Next
-      If myBool Then
+      If isNew Then
         hist.Enqueue(New Object() {wb.DocumentTitle, e.Url})
       End If
     Else
@@ -395,7 +392,7 @@ Public Class frminvbrowser
   ''' The status text holds the link under the cursor when the menu opens. It is saved to settings
   ''' so that Copy Link, Open in IE and Open Image Link can use it after the menu closes.
   ''' </summary>
-  Private Sub MainContextMenu_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MainCM.Opening
+  Private Sub MainCM_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MainCM.Opening
     My.Settings.StatusText = Ibrowser.slbstatus.Text
     If Not IsNothing(oElement) Then
       If oElement.TagName = "IMG" Then
