@@ -11,13 +11,13 @@ Public Class DownloadManager
     ''' </summary>
     Public Shared Function FormatBytes(ByVal bytes As Long) As String
         If (bytes >= 1073741824) Then
-            Dim size As Double = CDbl(bytes / 1073741824)
+            Dim size As Double = bytes / 1073741824
             Return String.Format("{0:N2}", size) & " GB"
         ElseIf bytes >= 1048576 And bytes <= 1073741823 Then
-            Dim size As Double = CDbl(bytes / 1048576)
+            Dim size As Double = bytes / 1048576
             Return String.Format("{0:N2}", size) & " MB"
         ElseIf bytes >= 1024 And bytes <= 1048575 Then
-            Dim size As Double = CDbl(bytes / 1024)
+            Dim size As Double = bytes / 1024
             Return String.Format("{0:N2}", size) & " KB"
         ElseIf bytes >= 0 And bytes <= 1023 Then
             Return String.Format("{0:N0}", bytes) & " Bytes"

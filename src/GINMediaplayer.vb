@@ -56,8 +56,7 @@ Public Class GINMediaplayer
         End If
         ' The setting may name one file or a folder; anything else leaves the list empty.
         GetFiles(My.Settings.MusicLocation)
-        Dim pl As IWMPPlaylist = Nothing
-        pl = ibrowser.mediaplayer.newPlaylist("ZalsaTro Songs", "")
+        Dim pl As IWMPPlaylist = ibrowser.mediaplayer.newPlaylist("ZalsaTro Songs", "")
 
         For Each sng As TreeNode In tvsongs.Nodes
             pl.appendItem(ibrowser.mediaplayer.newMedia(sng.Tag.ToString))
@@ -117,8 +116,7 @@ Public Class GINMediaplayer
     End Sub
 
     Private Sub btnplaylist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnplaylist.Click
-        Dim pl As IWMPPlaylist = Nothing
-        pl = ibrowser.mediaplayer.newPlaylist("ZalsaTro Songs", "")
+        Dim pl As IWMPPlaylist = ibrowser.mediaplayer.newPlaylist("ZalsaTro Songs", "")
         ibrowser.mediaplayer.currentPlaylist = pl
         For Each sng As TreeNode In tvsongs.Nodes
             pl.appendItem(ibrowser.mediaplayer.newMedia(sng.Tag.ToString))

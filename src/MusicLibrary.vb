@@ -248,10 +248,9 @@ Public Class MusicLibrary
     End Sub
 
     Private Sub StartPlaylistTool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartPlaylistTool.Click
-        Dim playlist As WMPLib.IWMPPlaylist = Nothing
         ' A new player playlist is built on every start. Items are appended in displayed order, so
         ' a shuffle done here decides the play order.
-        playlist = Ibrowser.mediaplayer.newPlaylist("ZalsaTro Songs", "")
+        Dim playlist As WMPLib.IWMPPlaylist = Ibrowser.mediaplayer.newPlaylist("ZalsaTro Songs", "")
         For Each songnode As TreeNode In tvplaylist.Nodes
             playlist.appendItem(Ibrowser.mediaplayer.newMedia((songnode.Tag).ToString))
         Next

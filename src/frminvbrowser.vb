@@ -185,7 +185,7 @@ Public Class frminvbrowser
   Private Sub wb_NavigatingExtended(ByVal sender As Object, ByVal e As InvBrowser.WebBrowserNavigatingExtendedEventArgs) Handles wb.NavigatingExtended
     MainForm.progbar.Visible = True
     ' Set on every navigation, not only for downloads.
-    My.Settings.CurrentDLURL = e.Url.ToString
+    My.Settings.CurrentDLURL = e.Url
     Dim dltype As String
     Dim unblocksite As String
     ' Download types are matched as a suffix of the URL, and the match is case-sensitive. With
@@ -195,20 +195,20 @@ Public Class frminvbrowser
     For Each dltype In My.Settings.DLTypes
       If e.Url.EndsWith(dltype) Then
         If My.Settings.UseDL Then
-          If Not My.Settings.DLHistory.Contains(e.Url.ToString) Then
+          If Not My.Settings.DLHistory.Contains(e.Url) Then
             e.Cancel = True
-            If Not DownloadManager.lbdownloads.Items.Contains(e.Url.ToString) Then DownloadManager.lbdownloads.Items.Add(e.Url.ToString)
+            If Not DownloadManager.lbdownloads.Items.Contains(e.Url) Then DownloadManager.lbdownloads.Items.Add(e.Url)
             DownloadManager.Show()
-            DownloadManager.lbdownloads.SelectedItem = e.Url.ToString
+            DownloadManager.lbdownloads.SelectedItem = e.Url
           Else
-            If My.Settings.DLHistory.Contains(e.Url.ToString) Then
+            If My.Settings.DLHistory.Contains(e.Url) Then
               e.Cancel = True
               DownloadManager.Show()
-              DownloadManager.lbdownloads.SelectedItem = e.Url.ToString
+              DownloadManager.lbdownloads.SelectedItem = e.Url
             End If
           End If
         Else
-          If Not My.Settings.DLHistory.Contains(e.Url.ToString) Then My.Settings.DLHistory.Add(e.Url.ToString)
+          If Not My.Settings.DLHistory.Contains(e.Url) Then My.Settings.DLHistory.Add(e.Url)
         End If
       End If
 
@@ -223,7 +223,7 @@ Public Class frminvbrowser
     ' Substring match. The first matching entry allows pop-ups; with none matching they are not
     ' allowed.
     For Each unblocksite In My.Settings.UnblockedSites
-      If e.Url.ToString.Contains(unblocksite) Then
+      If e.Url.Contains(unblocksite) Then
         TempAllowPopupsTool.Checked = True
         Exit For
       Else
@@ -244,22 +244,22 @@ Public Class frminvbrowser
       ' manager but is not added to DLHistory, and the window is not cancelled.
       If e.Url.EndsWith(dlurl) Then
         If My.Settings.UseDL = True Then
-          If Not My.Settings.DLHistory.Contains(e.Url.ToString) Then
+          If Not My.Settings.DLHistory.Contains(e.Url) Then
             e.Cancel = True
-            If Not DownloadManager.lbdownloads.Items.Contains(e.Url.ToString) Then
-              DownloadManager.lbdownloads.Items.Add(e.Url.ToString)
+            If Not DownloadManager.lbdownloads.Items.Contains(e.Url) Then
+              DownloadManager.lbdownloads.Items.Add(e.Url)
             End If
             DownloadManager.Show()
-            DownloadManager.lbdownloads.SelectedItem = e.Url.ToString
+            DownloadManager.lbdownloads.SelectedItem = e.Url
           Else
-            If My.Settings.DLHistory.Contains(e.Url.ToString) Then
+            If My.Settings.DLHistory.Contains(e.Url) Then
               e.Cancel = True
               DownloadManager.Show()
             End If
           End If
         Else
-          If Not My.Settings.DLHistory.Contains(e.Url.ToString) Then
-            DownloadManager.lbdownloads.Items.Add(e.Url.ToString)
+          If Not My.Settings.DLHistory.Contains(e.Url) Then
+            DownloadManager.lbdownloads.Items.Add(e.Url)
           End If
         End If
       End If
@@ -278,28 +278,28 @@ Public Class frminvbrowser
     If oElement IsNot Nothing AndAlso oElement.TagName = "A" Then
       e.Cancel = True
       Dim frm As New frminvbrowser
-      IbrowserManager.AddTab(frm, e.Url.ToString)
+      IbrowserManager.AddTab(frm, e.Url)
     ElseIf oElement IsNot Nothing AndAlso oElement.TagName = "FONT" Then
       e.Cancel = True
       Dim frm As New frminvbrowser
-      IbrowserManager.AddTab(frm, e.Url.ToString)
+      IbrowserManager.AddTab(frm, e.Url)
     ElseIf oElement IsNot Nothing AndAlso oElement.TagName = "IMG" Then
       e.Cancel = True
       Dim frm As New frminvbrowser
-      IbrowserManager.AddTab(frm, e.Url.ToString)
+      IbrowserManager.AddTab(frm, e.Url)
     Else
       If My.Settings.Popupblocker Then
         If TempAllowPopupsTool.Checked Then
           e.Cancel = True
           Dim frm As New frminvbrowser
-          IbrowserManager.AddTab(frm, e.Url.ToString)
+          IbrowserManager.AddTab(frm, e.Url)
         Else
           ' A blocked popup keeps its URL in popURL, which the InfoBar menu items later open. A
           ' failure to play the sound is ignored.
           Try
             e.Cancel = True
             InfoBar.Show()
-            popURL = e.Url.ToString
+            popURL = e.Url
             My.Computer.Audio.Play(My.Resources.Windows_Pop_up_Blocked, AudioPlayMode.Background)
           Catch ex As Exception
 
@@ -309,7 +309,7 @@ Public Class frminvbrowser
       Else
         e.Cancel = True
         Dim frm As New frminvbrowser
-        IbrowserManager.AddTab(frm, e.Url.ToString)
+        IbrowserManager.AddTab(frm, e.Url)
       End If
     End If
 
@@ -543,7 +543,7 @@ Public Class frminvbrowser
   ''' Reloading makes NavigatingExtended check the unblocked list again with the new domain.
   ''' </summary>
   Private Sub CurrentURLToUnblockedSitesTool_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CurrentURLToUnblockedSitesTool.Click
-    My.Settings.UnblockedSites.Add(wb.Document.Domain.ToString)
+    My.Settings.UnblockedSites.Add(wb.Document.Domain)
     CurrentWB.Navigate(CurrentWB.Url.ToString)
   End Sub
 
@@ -618,14 +618,12 @@ Public Class frminvbrowser
     Dim myFile As String
     Dim mySplit() As String
     Try
-      Dim picturesFolder As String
-      picturesFolder = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
-      SaveFileDialog1.InitialDirectory = picturesFolder.ToString
+      SaveFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)
       ' The file name defaults to the last path segment of src, so "img/logo.gif" gives
       ' "logo.gif".
       mySplit = Split(oElement.GetAttribute("src"), "/")
       SaveFileDialog1.Title = "Save Web Image"
-      SaveFileDialog1.FileName = mySplit(UBound(mySplit)).ToString
+      SaveFileDialog1.FileName = mySplit(UBound(mySplit))
       SaveFileDialog1.Filter = " .jpg|*.jpg|.gif|*.gif"
       If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
         myFile = SaveFileDialog1.FileName
@@ -666,7 +664,7 @@ Public Class frminvbrowser
   Private Sub TurnOffPopupBlockerTool_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TurnOffPopupBlockerTool.Click
     My.Settings.Popupblocker = False
     ' Reloads the site's domain now that the blocker is off.
-    CurrentWB.Navigate(wb.Document.Domain.ToString)
+    CurrentWB.Navigate(wb.Document.Domain)
     InfoBar.Visible = False
   End Sub
 
@@ -679,7 +677,7 @@ Public Class frminvbrowser
 
 
   Private Sub AddSiteToUnblockedSites_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddSiteToUnblockedSites.Click
-    My.Settings.UnblockedSites.Add(wb.Document.Domain.ToString)
+    My.Settings.UnblockedSites.Add(wb.Document.Domain)
     TempAllowPopupsTool.Checked = True
     InfoBar.Visible = False
     Dim frm As New frminvbrowser
