@@ -1,5 +1,5 @@
 ''' <summary>
-''' The browsing jobs, run from the main window through the tabs as the program joins them.
+''' What a user does while browsing, run from the main window through the tabs as the program joins them.
 ''' </summary>
 Public Class BrowsingTests
     ''' <summary>Opens the address in a new tab, as a link opened in a new tab does.</summary>

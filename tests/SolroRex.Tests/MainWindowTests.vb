@@ -1,4 +1,4 @@
-''' <summary>The main window's start and the jobs of its own boxes, buttons and music menu.</summary>
+''' <summary>The main window's start and what its own boxes, buttons and music menu do.</summary>
 Public Class MainWindowTests
     <Fact>
     Public Sub MainWindowOpensOneTabWithTheCurrentBrowser()

@@ -37,7 +37,7 @@ End Module
 
 ''' <summary>What the tests start from.</summary>
 Public Module Given
-    ''' <summary>The main window, from which each job starts.</summary>
+    ''' <summary>The main window, from which each test starts.</summary>
     Public ReadOnly Property Main As Ibrowser
         Get
             Return Program.MyProject.Forms.Ibrowser

@@ -1,7 +1,7 @@
 ''' <summary>
-''' Slips that gave wrong results: each test fails with the slip back in place.
+''' Results that once came out wrong: each test fails if the fault comes back.
 ''' </summary>
-Public Class SlipTests
+Public Class RegressionTests
     <Fact>
     Public Sub EachThemeButtonSetsOnlyItsOwnFlag()
         Ui.Run(Sub()
