@@ -110,21 +110,21 @@ Public Class DLMulti
     ''' </summary>
     Public Shared Function FormatBytes(ByVal bytes As Long) As String
 
-        Dim StrVal As Double
+        Dim size As Double
         If (bytes >= 1073741824) Then
 
-            StrVal = bytes / 1073741824
-            Return String.Format("{0:N2}", StrVal) & " GB"
+            size = bytes / 1073741824
+            Return String.Format("{0:N2}", size) & " GB"
 
         ElseIf bytes >= 1048576 And bytes <= 1073741823 Then
 
-            StrVal = bytes / 1048576
-            Return String.Format("{0:N2}", StrVal) & " MB"
+            size = bytes / 1048576
+            Return String.Format("{0:N2}", size) & " MB"
 
         ElseIf bytes >= 1024 And bytes <= 1048575 Then
 
-            StrVal = bytes / 1024
-            Return String.Format("{0:N2}", StrVal) & " KB"
+            size = bytes / 1024
+            Return String.Format("{0:N2}", size) & " KB"
 
         ElseIf bytes >= 0 And bytes <= 1023 Then
 
